@@ -1,0 +1,54 @@
+Partial Class EditStoreForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents butCancel As System.Windows.Forms.Button
+    Friend WithEvents butOK As System.Windows.Forms.Button
+    Friend WithEvents TabControlEditStore As System.Windows.Forms.TabControl
+    Friend WithEvents tabItems As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBoxItemDetails As System.Windows.Forms.GroupBox
+    Friend WithEvents butItemAdd As System.Windows.Forms.Button
+    Friend WithEvents butItemUpdate As System.Windows.Forms.Button
+    Friend WithEvents comboCategory As System.Windows.Forms.ComboBox
+    Friend WithEvents txtItem As System.Windows.Forms.TextBox
+    Friend WithEvents lblCategory As System.Windows.Forms.Label
+    Friend WithEvents lblAisle As System.Windows.Forms.Label
+    Friend WithEvents lblItem As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxMasterList As System.Windows.Forms.GroupBox
+    Friend WithEvents lstMasterList As System.Windows.Forms.ListView
+    Friend WithEvents butItemRemove As System.Windows.Forms.Button
+    Friend WithEvents tabAisles As System.Windows.Forms.TabPage
+    Friend WithEvents tabCategories As System.Windows.Forms.TabPage
+    Friend WithEvents tabStore As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblLastModified As System.Windows.Forms.Label
+    Friend WithEvents lblItems As System.Windows.Forms.Label
+    Friend WithEvents lblAisles As System.Windows.Forms.Label
+    Friend WithEvents lblLabelAisles As System.Windows.Forms.Label
+    Friend WithEvents lblLabelModified As System.Windows.Forms.Label
+    Friend WithEvents lblLabelItems As System.Windows.Forms.Label
+    Friend WithEvents txtStoreZip As System.Windows.Forms.TextBox
+    Friend WithEvents txtStoreState As System.Windows.Forms.TextBox
+    Friend WithEvents txtStoreCity As System.Windows.Forms.TextBox
+    Friend WithEvents lblZip As System.Windows.Forms.Label
+    Friend WithEvents txtStoreName As System.Windows.Forms.TextBox
+    Friend WithEvents lblState As System.Windows.Forms.Label
+    Friend WithEvents lblCity As System.Windows.Forms.Label
+    Friend WithEvents lblName As System.Windows.Forms.Label
+    Friend WithEvents comboAisle As System.Windows.Forms.ComboBox
+    Friend WithEvents butItemClear As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents butSetLastNumberedAisle As System.Windows.Forms.Button
+    Friend WithEvents txtLastNumberedAisle As System.Windows.Forms.TextBox
+    Friend WithEvents butAisleRemove As System.Windows.Forms.Button
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents comboAfter As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents butAisleClear As System.Windows.Forms.Button
+    Friend WithEvents butAisleAdd As System.Windows.Forms.Button
+    Friend WithEvents butAisleUpdate As System.Windows.Forms.Button
+    Friend WithEvents comboBefore As System.Windows.Forms.ComboBox
+End Class
