@@ -3,58 +3,6 @@ Imports SLM5.PublicModule
 Partial Public Class EditStoreForm
     Inherits System.Windows.Forms.Form
 
-#Region "Private Variables, Constants and Properties"
-
-    ''' <summary>
-    ''' {0} is the current name, {1} the number of other stores holding the item, {2} the new name.
-    ''' </summary>
-    Private Const DIALOG_RENAME_ITEM_PLURAL = _
-        "The item you are renaming, '{0}', also exists in another {1} stores " & _
-        "besides the current one. Do you want to rename it to '{2}' across all stores?" & vbCrLf & vbCrLf & _
-        "(Tip: Answering No will only rename it in the store you are currently editing.)"
-    ''' <summary>
-    ''' {0} is the current name, {1} the other store's name, {2} the new name.
-    ''' </summary>
-    Private Const DIALOG_RENAME_ITEM_SINGLE = _
-        "The item you are renaming, '{0}', also exists in another store, '{1}'. Do you want to rename " & _
-        "it to '{2}' in both stores?" & vbCrLf & vbCrLf & _
-        "(Tip: Answering No will only rename it in the store you are currently editing.)"
-    ''' <summary>
-    ''' {0} is the current name, {1} the new name, {2} the category the new name already has, {3}
-    ''' the category picked here.
-    ''' </summary>
-    Private Const DIALOG_CONFIRM_UPDATE_ITEM_NEW_NAME_EXISTS_IN_ANOTHER_STORE = _
-        "You are renaming this item from '{0}' to '{1}'. '{1}' already exists in at least one other store, but " & _
-        "in category '{2}', which is different from the category you selected here, '{3}'. If you proceed, " & _
-        "the category for '{1}' will be changed to '{3}' across all stores." & vbCrLf & vbCrLf & _
-        "Do you want to proceed anyway?" & vbCrLf & vbCrLf & _
-        "(Tip: To use item '{1}' in this store under category '{2}' without changing the item's category " & _
-        "in other stores, select No now and then give this item a slightly different name before updating it.)"
-    ''' <summary>
-    ''' {3} counts every store holding the item, this one included, so it is the other-store count
-    ''' plus one.
-    ''' </summary>
-    Private Const DIALOG_CONFIRM_UPDATE_ITEM_CHANGING_CATEGORY = _
-        "You are changing the category for '{0}' from '{1}' to '{2}'. If you proceed, " & _
-        "the category for '{0}' will be changed to '{2}' across all {3} stores that " & _
-        "include this item." & vbCrLf & vbCrLf & _
-        "Do you want to proceed anyway?" & vbCrLf & vbCrLf & _
-        "(Tip: To use this item in this store under category '{2}' without changing " & _
-        "the item's category in other stores, select No now and then give this item " & _
-        "a slightly different name before updating it.)"
-    ''' <summary>
-    ''' {0} is the old category, {1} the new one, {2} the store total including this store.
-    ''' </summary>
-    Private Const DIALOG_CONFIRM_UPDATE_ITEM_CHANGING_CATEGORY_DURING_RENAME = _
-        "You are changing the category for this item from '{0}' to '{1}'. If you proceed, " & _
-        "its category will be changed to '{1}' across all {2} stores that " & _
-        "include this item." & vbCrLf & vbCrLf & _
-        "Do you want to proceed anyway?" & vbCrLf & vbCrLf & _
-        "(Tip: To use this item in this store under category '{1}' without changing " & _
-        "the item's category in other stores, select No now and then give this item " & _
-        "a slightly different name before updating it.)"
-
-#End Region
 
     ''' <summary>
     ''' Applies the edit box, aisle and category to the selected item through one of the scenarios A

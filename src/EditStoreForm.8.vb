@@ -636,7 +636,7 @@ Partial Public Class EditStoreForm
             intIndex = .SelectedItems(0).Index
             strCategoryName = .Items(intIndex).SubItems(0).Text
             intCategoryID = CInt(.Items(intIndex).SubItems(2).Text)
-            intNumberOfItems = NumberOfItemsUsing(ItemAttribute.Category, intCategoryID)
+            intNumberOfItems = NumberOfItemsUsing(QUERY_ITEMS_IN_CATEGORY_ALLSTORES, intCategoryID)
             ' Zero or one dependent item removes the category without asking. The prompt appears
             ' only for two or more.
             If intNumberOfItems <= 1 OrElse UserAnsweredAlertYes(intNumberOfItems & DIALOG_CONFIRM_REMOVE_CATEGORY1 _

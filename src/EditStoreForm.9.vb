@@ -12,11 +12,6 @@ Partial Public Class EditStoreForm
     ' Categories Tab
     Private Const SELECT_IMAGE_FILES As String = "Select Image File for Category "
     Private Const PNG_FILE_MASK As String = "PNG files|*.png"
-    ''' <summary>
-    ''' {0} is replaced with the categories folder path.
-    ''' </summary>
-    Private Const DIALOG_CANT_COPY_IMAGE_FILE As String = "Unable to copy the selected image file to this application's categories folder. It is recommended that you select " & _
-        "an image file that is already located in the categories folder ({0})."
     Private Const DIALOG_IMAGE_PROBLEM_TITLE As String = "Unable to Use Selected Image File"
     Private Const DIALOG_WRONG_IMAGE_TYPE As String = "The selected image file must be in PNG format."
     Private Const DIALOG_WRONG_IMAGE_SIZE As String = "The selected file must contain a valid PNG image that is 50x50 pixels in size."
@@ -26,7 +21,6 @@ Partial Public Class EditStoreForm
     ''' items are currently assigned to category 'Dairy'...".
     ''' </summary>
     Private Const DIALOG_CONFIRM_REMOVE_CATEGORY1 As String = " items are currently assigned to category '"
-    Private Const DIALOG_CONFIRM_REMOVE_CATEGORY2A As String = "' in the current store. If you proceed, these items will no longer be selectable by category." & vbCrLf & vbCrLf & "Remove this category from the current store anyway?"
 
     ' End Categories Tab
 
@@ -89,7 +83,7 @@ Partial Public Class EditStoreForm
 
             strCurrentCategoryName = CType(chklistCategories.Items(e.Index), String)
             intCurrentCategoryID = CType(TableLookUp(editDefinedCategories, "CategoryName", strCurrentCategoryName, "CategoryID"), Integer)
-            intItemCountInCategory = NumberOfItemsUsing(ListItemProperty.Category, intCurrentCategoryID)
+            intItemCountInCategory = NumberOfItemsUsing(QUERY_ITEMS_IN_CATEGORY_ALLSTORES, intCurrentCategoryID)
 
             If e.NewValue = CheckState.Unchecked Then
                 If intItemCountInCategory > 0 Then

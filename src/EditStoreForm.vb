@@ -68,6 +68,7 @@ Partial Public Class EditStoreForm
     Private editCategoryStoreMappings As DataTable
     Private editSavedLists As DataTable
     Private editSavedListItems As DataTable
+    Private Shared editDefinedAisles As DataTable
 #End Region
 
 #Region " Declaration of Highest Category and Aisle Numbers "

@@ -366,6 +366,7 @@ Partial Public Class MainForm
     ''' state run it once more.
     ''' </summary>
     Private Sub MainForm_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+        Static ed As Boolean
 
         Call ArrangeFormControlsDuringResize()
 

@@ -47,7 +47,7 @@ Partial Public Class MainForm
             ' adds the item and then opens the comment dialog.
             Case ChrW(Keys.LineFeed)
                 If lstMasterList.SelectedIndex > -1 Then
-                    AddSelectedMasterListItemToShoppingList(ADD_ITEM_WITH_COMMENT)
+                    AddSelectedMasterListItemToShoppingList(ADD_MODE_COMMENT)
                     txtQuickFind.Text = ""
                     ' Handled suppresses the key, so no character is inserted.
                     e.Handled = True
@@ -60,7 +60,7 @@ Partial Public Class MainForm
                     ' Only Shift on its own matches. Shift combined with another modifier falls
                     ' through to a plain add.
                     If Control.ModifierKeys = Keys.Shift Then
-                        AddSelectedMasterListItemToShoppingList(ADD_ITEM_WITH_COUPON)
+                        AddSelectedMasterListItemToShoppingList(ADD_MODE_COUPON)
                     Else
                         AddSelectedMasterListItemToShoppingList()
                     End If
@@ -276,7 +276,7 @@ Partial Public Class MainForm
 
         If ExtraItemsForm.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
 
-            SetMouseCursor(Me, MOUSE_CURSOR_BUSY)
+            SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
             'Retrieve current content of the database prior to potential updates, just in case an error occurs that forces a rethink.
             dtMLItemsTemp = MasterListItems.Copy
@@ -375,14 +375,14 @@ Partial Public Class MainForm
                         Else
                             ' A failed save is only reported. The added rows stay in memory.
                             If Not SaveDataFileSuccessful(dSet, exSave) Then
-                                SetMouseCursor(Me, MOUSE_CURSOR_READY_TO_ACT)
+                                SetMouseCursor(Me, enumMouseCursor.Arrow)
                                 ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", exSave)
                             End If
                         End If
 
                         ' The display is refreshed so that newly added master items appear.
                         PopulateWindowDisplay()
-                        SetMouseCursor(Me, MOUSE_CURSOR_READY_TO_ACT)
+                        SetMouseCursor(Me, enumMouseCursor.Arrow)
                     End If
                 End If
             Catch ex As Exception
@@ -404,7 +404,7 @@ Partial Public Class MainForm
         ' With an empty shopping list nothing is delivered, and any queued extra items wait for
         ' the next delivery.
         If lstShoppingList.Items.Count > 0 Then
-            SetMouseCursor(Me, MOUSE_CURSOR_BUSY)
+            SetMouseCursor(Me, enumMouseCursor.Hourglass)
             Try
                 'Check whether our target DataTable already has any columns defined
                 If ListToPrint.Columns.Count = 0 Then
@@ -455,7 +455,7 @@ Partial Public Class MainForm
                     ' Cleared so the same extra items are not delivered again.
                     ExtraItems.Clear()
                 End If
-                SetMouseCursor(Me, MOUSE_CURSOR_READY_TO_ACT)
+                SetMouseCursor(Me, enumMouseCursor.Arrow)
                 PrintForm.ShowDialog()
                 ' The flag is read before the form is disposed.
                 If PrintForm.booShoppingListDelivered Then
@@ -468,7 +468,7 @@ Partial Public Class MainForm
                 ' Rows are cleared but the columns are kept for the next delivery.
                 ListToPrint.Clear()
             Catch ex As Exception
-                SetMouseCursor(Me, MOUSE_CURSOR_READY_TO_ACT)
+                SetMouseCursor(Me, enumMouseCursor.Arrow)
                 ShowUnexpectedError("Whoops, a problem occurred trying to prepare the shopping list for use (" & ex.Message & ").")
             End Try
         End If
@@ -477,7 +477,7 @@ Partial Public Class MainForm
 
 #Region "Building the Shopping List"
 
-    Private Sub AddSelectedMasterListItemToShoppingList(Optional ByVal AddMode As Integer = ADD_ITEM_WITHOUT_COMMENT)
+    Private Sub AddSelectedMasterListItemToShoppingList(Optional ByVal AddMode As Integer = ADD_MODE_REGULAR)
 
         Dim strItemName As String
         Dim intItemID As Integer        'ItemID of the item to add to the shopping list
@@ -508,13 +508,13 @@ Partial Public Class MainForm
                     strItemComment = lblQuickComment.Text
                 End If
                 'And is this a coupon item too?
-                If AddMode = ADD_ITEM_WITH_COUPON Then
+                If AddMode = ADD_MODE_COUPON Then
                     ' For example, quantity "2", unit "kg" and Shift give "2 kg, COUPON".
                     strItemComment &= ", COUPON"
                 End If
                 ' A typed quantity applies to one added item only.
                 ClearQuickComment()
-            ElseIf AddMode = ADD_ITEM_WITH_COUPON Then
+            ElseIf AddMode = ADD_MODE_COUPON Then
                 strItemComment = STR_COUPON
             End If
             strEntry = New ShoppingListItem(strItemName, intItemID, strItemComment)
@@ -525,7 +525,7 @@ Partial Public Class MainForm
             lstShoppingList.SetSelected(lstShoppingList.Items.IndexOf(strEntry), True)
             booShoppingListChanged = True
             UpdateStatusBarListItems()              '<- make sure that the number of items in the shopping list is accurate - indicate in status message.
-            If AddMode = ADD_ITEM_WITH_COMMENT Then
+            If AddMode = ADD_MODE_COMMENT Then
                 ShowCommentDialog()
             End If
             ' Deselecting stops the next click or Enter from adding the same item again.
@@ -542,12 +542,12 @@ Partial Public Class MainForm
     Private Sub lstMasterList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lstMasterList.Click
         Dim AddMode As Integer      'Indicates to calling procedure whether we're just adding the current item in the master list to the shopping list or tagging specific criteria to it
 
-        AddMode = ADD_ITEM_WITHOUT_COMMENT
+        AddMode = ADD_MODE_REGULAR
         ' Shift takes precedence when both Shift and Ctrl are held.
         If My.Computer.Keyboard.ShiftKeyDown Then
-            AddMode = ADD_ITEM_WITH_COUPON
+            AddMode = ADD_MODE_COUPON
         ElseIf My.Computer.Keyboard.CtrlKeyDown Then
-            AddMode = ADD_ITEM_WITH_COMMENT
+            AddMode = ADD_MODE_COMMENT
         End If
         AddSelectedMasterListItemToShoppingList(AddMode)
         txtQuickFind.Text = ""

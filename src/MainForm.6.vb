@@ -3,17 +3,6 @@ Imports SLM5.PublicModule
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region "FIELDS"
-
-#End Region
-
-#Region "CONSTANTS"
-
-    Private Const DIALOG_CONFIRM_CLEAR_SHOPPING_LIST As String = "Are you sure you want to clear your current shopping list?" & vbNewLine & vbNewLine & "(Tip: You can turn off warning messages such as this one in Settings.)"
-    Private Const DIALOG_CONFIRM_REMOVE_ITEMS As String = "Are you sure you want to remove the selected items?" & vbNewLine & vbNewLine & "(Tip: You can turn off warning messages such as this one in Settings.)"
-
-#End Region
-
 #Region "SHOPPING LIST - COMMENTS (PART 1)"
     Private Sub lstMasterList_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstMasterList.MouseWheel, lstShoppingList.MouseWheel
         ' Read before SetControlFontSize runs, since the column width scaling below needs the old

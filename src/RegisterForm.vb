@@ -41,13 +41,13 @@ Public Class RegisterForm
         ' EFFECTS : validates registration code. If code is determined to be valid, 
         '           the registration code is stored in user settings
 
-        SetMouseCursor(Me, MousePointer.HourGlass)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
         ' The code is accepted when it matches at least 3 of this PC's hardware IDs.
         If Protect.NumberOfMatchingHardwareIDs(txtRegCode.Text) >= 3 Then
             ' The stored value is the scrambled code, not the text as typed.
             My.Settings.RegCode = ScramblePassword(txtRegCode.Text)
-            SetMouseCursor(Me, MousePointer.Default)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
 
             gbooRunningAsTrial = False
 
@@ -58,7 +58,7 @@ Public Class RegisterForm
         Else
             ' Not a valid registration code
             My.Settings.RegCode = ""
-            SetMouseCursor(Me, MousePointer.Default)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
 
             If UserAnsweredAlertYes("The Registration Code you entered is not valid. Do you want to purchase SLM now?", "Shopping List Manager") Then
                 System.Diagnostics.Process.Start("https://www.vendor.example/purchase.php")
@@ -74,7 +74,7 @@ Public Class RegisterForm
         ' REQUIRES: nothing
         ' EFFECTS : initializes form when form is shown for the first time
 
-        SetMouseCursor(Me, MousePointer.HourGlass)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
         ' Don't allow Registration Code entry while generating the instalation code.
         ' The user could get an invalid Installation Code if they enter 
@@ -103,7 +103,7 @@ Public Class RegisterForm
         txtRegCode.Enabled = True
         txtRegCode.Focus()
 
-        SetMouseCursor(Me, MousePointer.Default)
+        SetMouseCursor(Me, enumMouseCursor.Arrow)
 
     End Sub
 
