@@ -1,0 +1,6 @@
+#!/usr/bin/env bash
+# Builds SLM5 and runs its tests under Xvfb, with the services the tests print and mail to.
+set -e
+cd "$(dirname "$0")"
+bash scripts/services.sh
+MONO_IOMAP=all xvfb-run -a dotnet test tests/SLM5.Tests
