@@ -172,15 +172,12 @@ Partial Public Class MainForm
                     ' they are refreshed once afterwards.
                     booSkipSelectedItemUpdateCode = True
                     lstShoppingList.BeginUpdate()
-                    Dim i As Integer
-                    ' Removing an item also drops it from SelectedIndices, so the count falls by
-                    ' one each pass and the loop ends once no selection is left.
-                    While lstShoppingList.SelectedIndices.Count > 0
-                        'Make sure this starts of with the first in the list, otherwise program hangs!
-                        i = lstShoppingList.SelectedIndices(0)
+                    ' The selected positions are read first, because removing an item can clear the
+                    ' selection; removing from the last one keeps the others' positions valid.
+                    For Each i As Integer In lstShoppingList.SelectedIndices.Cast(Of Integer)().OrderByDescending(Function(n) n).ToList()
                         lstShoppingList.Items.RemoveAt(i)
                         booShoppingListChanged = True
-                    End While
+                    Next
                     booSkipSelectedItemUpdateCode = False
                     lstShoppingList.EndUpdate()
                 End If

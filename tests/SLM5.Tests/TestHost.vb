@@ -19,19 +19,37 @@ Public Module TestHost
         Return strHome
     End Function
 
+    Private intAnswering As Integer
+    Private lstUnexpected As New List(Of String)
+
+    ' Closes any dialog that no test answers, so that a test fails instead of waiting for ever.
+    Private Sub CloseUnexpectedDialogs(sender As Object, e As EventArgs)
+        If intAnswering > 0 Then Return
+        For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.Modal).ToList()
+            lstUnexpected.Add(MessageText(dialog))
+            dialog.Close()
+        Next
+    End Sub
+
     Public Sub OnUiThread(ByVal body As Action)
         Dim exFailure As Exception = Nothing
+        lstUnexpected.Clear()
         Dim thread As New Thread(Sub()
-                                     Try
-                                         body()
-                                     Catch ex As Exception
-                                         exFailure = ex
-                                     End Try
+                                     Using timerWatch As New System.Windows.Forms.Timer With {.Interval = 2000}
+                                         AddHandler timerWatch.Tick, AddressOf CloseUnexpectedDialogs
+                                         timerWatch.Start()
+                                         Try
+                                             body()
+                                         Catch ex As Exception
+                                             exFailure = ex
+                                         End Try
+                                     End Using
                                  End Sub)
         thread.SetApartmentState(ApartmentState.STA)
         thread.Start()
         thread.Join()
         If exFailure IsNot Nothing Then Throw New Exception(exFailure.ToString(), exFailure)
+        If lstUnexpected.Count > 0 Then Throw New Exception("Unexpected dialog: " & String.Join(" / ", lstUnexpected))
     End Sub
 
     ' A new, empty user data folder holding the shipped data file, and the default settings.
@@ -47,19 +65,36 @@ Public Module TestHost
         End If
         dSet = New DataSet
         gbooRunningAsTrial = True
-        SLM5.My.MySettings.Default.Reset()
+        ResetSettings()
         gbooShowWarningMessages = True
         Return strDir
     End Function
 
+    ' Every setting back to its default value.
+    Private Sub ResetSettings()
+        Dim settings As SLM5.My.MySettings = SLM5.My.MySettings.Default
+        For Each prop As Configuration.SettingsProperty In settings.Properties
+            Dim strDefault As String = CStr(prop.DefaultValue)
+            If prop.PropertyType Is GetType(String) Then
+                settings(prop.Name) = If(strDefault, "")
+            ElseIf String.IsNullOrEmpty(strDefault) Then
+                settings(prop.Name) = Activator.CreateInstance(prop.PropertyType)
+            Else
+                settings(prop.Name) = ComponentModel.TypeDescriptor.GetConverter(prop.PropertyType).ConvertFromInvariantString(strDefault)
+            End If
+        Next
+    End Sub
+
     ' Starts the main window as the program does, continuing the trial at the splash screen.
     Public Function StartMainForm(ParamArray answers() As Action(Of Form)) As MainForm
-        Dim frm As New MainForm
+        Dim frm As MainForm = SLM5.My.MyProject.Forms.MainForm
         Dim allAnswers As New List(Of Action(Of Form)) From {Sub(f) ClickButton(f, "Continue Trial")}
         allAnswers.AddRange(answers)
         Using New DialogAnswers(allAnswers.ToArray())
             frm.Show()
-            Application.DoEvents()
+            For i As Integer = 1 To 10
+                Application.DoEvents()
+            Next
         End Using
         Return frm
     End Function
@@ -111,6 +146,7 @@ Public Module TestHost
 
         Public Sub New(ParamArray answersInOrder() As Action(Of Form))
             answers = New Queue(Of Action(Of Form))(answersInOrder)
+            intAnswering += 1
             timerAnswer.Start()
         End Sub
 
@@ -118,9 +154,13 @@ Public Module TestHost
             Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso Not answered.Contains(f))
             If dialog Is Nothing Then Return
             answered.Add(dialog)
+            ' A default form instance is shown again after it closes.
+            AddHandler dialog.FormClosed, Sub() answered.Remove(dialog)
             Seen.Add(MessageText(dialog))
             If answers.Count = 0 Then Throw New InvalidOperationException("Unexpected dialog: " & MessageText(dialog))
-            answers.Dequeue()(dialog)
+            ' Answered after the tick, so that a dialog the answer opens can be answered too.
+            Dim answer As Action(Of Form) = answers.Dequeue()
+            dialog.BeginInvoke(answer, dialog)
         End Sub
 
         Public ReadOnly Property AllAnswered As Boolean
@@ -131,6 +171,7 @@ Public Module TestHost
 
         Public Sub Dispose() Implements IDisposable.Dispose
             timerAnswer.Dispose()
+            intAnswering -= 1
         End Sub
     End Class
 

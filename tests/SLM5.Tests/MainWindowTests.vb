@@ -1,0 +1,328 @@
+Imports SLM5
+
+Public Class MainWindowTests
+
+    Private Shared Sub SelectStoreItem(ByVal frm As MainForm, ByVal strName As String)
+        frm.lstMasterList.SelectedIndex = frm.lstMasterList.FindStringExact(strName)
+    End Sub
+
+    Private Shared Function ShoppingList(ByVal frm As MainForm) As List(Of String)
+        Return frm.lstShoppingList.Items.Cast(Of Object)().Select(Function(i) CStr(i.ItemName & "|" & i.ItemComment)).ToList()
+    End Function
+
+    Private Shared Sub AddItems(ByVal frm As MainForm, ParamArray names() As String)
+        For Each strName As String In names
+            SelectStoreItem(frm, strName)
+            Click(frm, "lstMasterList_Click")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AddItemsWithQuickAmountUnitCouponAndQuickFind()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                ' Quick amount 2 with unit "pints", then a plain click adds "milk" with that comment.
+                frm.butNum2.PerformClick()
+                frm.comboUnit.SelectedItem = "pints"
+                AddItems(frm, "milk")
+                ' The context menu adds with a coupon.
+                SelectStoreItem(frm, "eggs")
+                frm.ContextMenuMasterListAddItemWithCoupon.PerformClick()
+                ' Enter in the quick find box adds the item found by typing.
+                frm.txtQuickFind.Text = "brea"
+                CallPrivate(frm, "txtQuickFind_KeyPress", frm.txtQuickFind, New KeyPressEventArgs(ChrW(Keys.Return)))
+                Assert.Equal({"bread|", "eggs|COUPON", "milk|2 pints"}, ShoppingList(frm).OrderBy(Function(s) s))
+                Assert.Equal("", frm.txtQuickFind.Text)
+                Assert.Equal("Shopping list: 3 items", frm.statuslabelListItems.Text)
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    Private Shared Sub SelectOnly(ByVal frm As MainForm, ParamArray names() As String)
+        frm.lstShoppingList.ClearSelected()
+        For i As Integer = 0 To frm.lstShoppingList.Items.Count - 1
+            If names.Contains(CStr(frm.lstShoppingList.Items(i).ItemName)) Then frm.lstShoppingList.SetSelected(i, True)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CommentsAndCouponsOnOneOrSeveralItems()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                AddItems(frm, "milk", "eggs")
+                SelectOnly(frm, "milk")
+                Using New DialogAnswers(Sub(f)
+                                            DirectCast(f, CommentForm).txtComment.Text = "large"
+                                            DirectCast(f, CommentForm).butOK.PerformClick()
+                                        End Sub,
+                                        Sub(f) DirectCast(f, CommentForm).butCoupon.PerformClick())
+                    Click(frm, "butComment_Click")
+                    SelectOnly(frm, "milk", "eggs")
+                    Click(frm, "butComment_Click")
+                End Using
+                Assert.Equal({"eggs|COUPON", "milk|large, COUPON"}, ShoppingList(frm).OrderBy(Function(s) s))
+                SelectOnly(frm, "milk", "eggs")
+                Using New DialogAnswers(Sub(f) DirectCast(f, CommentForm).butRemove.PerformClick())
+                    Click(frm, "butComment_Click")
+                End Using
+                Assert.Equal({"eggs|", "milk|"}, ShoppingList(frm).OrderBy(Function(s) s))
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RemoveSelectAllAndClearTheList()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                AddItems(frm, "milk", "eggs", "bread", "tea")
+                SelectOnly(frm, "eggs")
+                Click(frm, "butRemoveItem_Click")
+                Assert.Equal(3, frm.lstShoppingList.Items.Count)
+                frm.ContextMenuShoppingListSelectAll.PerformClick()
+                Assert.Equal(3, frm.lstShoppingList.SelectedItems.Count)
+                Dim answers As New DialogAnswers(Sub(f) ClickButton(f, "No"), Sub(f) ClickButton(f, "Yes"))
+                Using answers
+                    Click(frm, "butRemoveItem_Click")
+                    Assert.Equal(3, frm.lstShoppingList.Items.Count)
+                    SelectOnly(frm, "milk", "tea")
+                    Click(frm, "butRemoveItem_Click")
+                End Using
+                Assert.Equal({"bread|"}, ShoppingList(frm))
+                Assert.StartsWith("Are you sure you want to remove the selected items?", answers.Seen(0))
+                Using New DialogAnswers(Sub(f) ClickButton(f, "Yes"))
+                    Click(frm, "butClearList_Click")
+                End Using
+                Assert.Equal(0, frm.lstShoppingList.Items.Count)
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FindItemsByQuickFindJumpLetterAndCategory()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                frm.txtQuickFind.Text = "CHE"
+                Assert.StartsWith("che", frm.lstMasterList.SelectedItem.ToString())
+                CallPrivate(frm, "pictClearQuickFind_Click", frm, EventArgs.Empty)
+                Assert.Equal("", frm.txtQuickFind.Text)
+                CallPrivate(frm, "lblJump_Click", frm.lblJumpM, EventArgs.Empty)
+                Assert.StartsWith("m", frm.lstMasterList.Items(frm.GetType().GetField("intFlashIndex", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm)).ToString())
+                ' Category 9 is Dairy in the shipped data.
+                CallPrivate(frm, "butCategory_Click", frm.butCategory09, EventArgs.Empty)
+                Dim dairy As List(Of String) = frm.lstMasterList.Items.Cast(Of Object)().Select(Function(i) i.ToString()).ToList()
+                Assert.Contains("milk", dairy)
+                Assert.DoesNotContain("bread", dairy)
+                CallPrivate(frm, "butShowAllCategories_Click", frm.butCategoriesAll, EventArgs.Empty)
+                Assert.Equal(183, frm.lstMasterList.Items.Count)
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveInsertAndDeleteASavedList()
+        OnUiThread(
+            Sub()
+                Dim strDir As String = NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                AddItems(frm, "milk", "eggs")
+                SelectOnly(frm, "milk")
+                Using New DialogAnswers(Sub(f)
+                                            DirectCast(f, CommentForm).txtComment.Text = "2 l"
+                                            DirectCast(f, CommentForm).butOK.PerformClick()
+                                        End Sub)
+                    Click(frm, "butComment_Click")
+                End Using
+                Dim booOKEnabledWhileEmpty As Boolean = True
+                Dim answers As New DialogAnswers(
+                    Sub(f)
+                        Dim dlg As SaveListForm = DirectCast(f, SaveListForm)
+                        booOKEnabledWhileEmpty = dlg.butOK.Enabled
+                        dlg.txtListName.Text = "Weekly"
+                        dlg.butOK.PerformClick()
+                    End Sub)
+                Using answers
+                    Click(frm, "SaveCurrentListMenuItem_Click")
+                End Using
+                Assert.True(answers.AllAnswered)
+                Assert.False(booOKEnabledWhileEmpty)
+                ' The data file was backed up before it was written.
+                Assert.True(File.Exists(Path.Combine(strDir, "slm-backup1.xml")))
+                Assert.DoesNotContain("Weekly", File.ReadAllText(Path.Combine(strDir, "slm-backup1.xml")))
+                Assert.Contains("<ListName>Weekly</ListName>", File.ReadAllText(gstrAppDataFilePath))
+
+                ' A name already used is refused and the dialog stays open.
+                Dim booStillOpen As Boolean
+                Dim refused As New DialogAnswers(
+                    Sub(f)
+                        DirectCast(f, SaveListForm).txtListName.Text = "Weekly"
+                        DirectCast(f, SaveListForm).butOK.PerformClick()
+                        booStillOpen = f.Visible
+                        DirectCast(f, SaveListForm).butCancel.PerformClick()
+                    End Sub,
+                    Sub(f) ClickButton(f, "OK"))
+                Using refused
+                    Click(frm, "SaveCurrentListMenuItem_Click")
+                End Using
+                Assert.StartsWith("This name is already in use.", refused.Seen(1))
+                Assert.True(booStillOpen)
+                Assert.Equal(1, SavedLists.Rows.Count)
+                frm.Dispose()
+
+                ' After a restart the list is there and inserts with its comment.
+                dSet = New DataSet
+                frm = StartMainForm()
+                Using New DialogAnswers(Sub(f)
+                                            Dim dlg As SelectSavedListRecipe = DirectCast(f, SelectSavedListRecipe)
+                                            dlg.lstSavedLists.SelectedIndex = 0
+                                            dlg.cmdOK.PerformClick()
+                                        End Sub)
+                    Click(frm, "InsertSavedListMenuItem_Click")
+                End Using
+                Assert.Equal({"eggs|", "milk|2 l"}, ShoppingList(frm).OrderBy(Function(s) s))
+
+                Using New DialogAnswers(Sub(f)
+                                            DirectCast(f, SelectSavedListRecipe).lstSavedLists.SelectedIndex = 0
+                                            DirectCast(f, SelectSavedListRecipe).cmdOK.PerformClick()
+                                        End Sub,
+                                        Sub(f) ClickButton(f, "Yes"))
+                    Click(frm, "DeleteSavedListMenuItem_Click")
+                End Using
+                Assert.Equal(0, SavedLists.Rows.Count)
+                Assert.DoesNotContain("Weekly", File.ReadAllText(gstrAppDataFilePath))
+                Using New DialogAnswers(Sub(f) ClickButton(f, "OK"))
+                    Click(frm, "InsertSavedListMenuItem_Click")
+                End Using
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveInsertAndDeleteARecipeOfSelectedItems()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                AddItems(frm, "flour, white", "eggs", "tea")
+                SelectOnly(frm, "flour, white", "eggs")
+                Using New DialogAnswers(Sub(f)
+                                            DirectCast(f, SaveRecipeForm).txtRecipeName.Text = "Pancakes"
+                                            DirectCast(f, SaveRecipeForm).butOK.PerformClick()
+                                        End Sub)
+                    Click(frm, "SaveRecipeSelectedMenuItem_Click")
+                End Using
+                Assert.Equal(2, SavedListItems.Rows.Count)
+                Assert.Equal(2, CInt(SavedLists.Rows(0)("ListType")))
+                gbooShowWarningMessages = False
+                Click(frm, "butClearList_Click")
+                Using New DialogAnswers(Sub(f)
+                                            DirectCast(f, SelectSavedListRecipe).lstSavedLists.SelectedIndex = 0
+                                            DirectCast(f, SelectSavedListRecipe).cmdOK.PerformClick()
+                                        End Sub)
+                    Click(frm, "InsertRecipeMenuItem_Click")
+                End Using
+                Assert.Equal({"eggs|", "flour, white|"}, ShoppingList(frm).OrderBy(Function(s) s))
+                Using New DialogAnswers(Sub(f)
+                                            DirectCast(f, SelectSavedListRecipe).lstSavedLists.SelectedIndex = 0
+                                            DirectCast(f, SelectSavedListRecipe).cmdOK.PerformClick()
+                                        End Sub,
+                                        Sub(f) ClickButton(f, "Yes"))
+                    Click(frm, "DeletedSavedRecipeMenuItem_Click")
+                End Using
+                Assert.Equal(0, SavedLists.Rows.Count)
+                Assert.Equal(0, SavedListItems.Rows.Count)
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StoreDefaultSavedListIsInsertedAtStart()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                AddItems(frm, "milk")
+                Using New DialogAnswers(Sub(f)
+                                            DirectCast(f, SaveListForm).txtListName.Text = "Basics"
+                                            DirectCast(f, SaveListForm).butOK.PerformClick()
+                                        End Sub)
+                    Click(frm, "SaveCurrentListMenuItem_Click")
+                End Using
+                StoreInfo.Rows(0)("DefaultSavedList") = "Basics"
+                Dim ex As Exception = Nothing
+                Assert.True(SaveDataFileSuccessful(dSet, ex))
+                frm.Dispose()
+                dSet = New DataSet
+                frm = StartMainForm()
+                Assert.Equal({"milk|"}, ShoppingList(frm))
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MissingDataFileOffersBackupsNewestFirst()
+        OnUiThread(
+            Sub()
+                Dim strDir As String = NewUserData()
+                File.Copy(gstrAppDataFilePath, Path.Combine(strDir, "slm-backup1.xml"))
+                File.Copy(gstrAppDataFilePath, Path.Combine(strDir, "slm-backup2.xml"))
+                File.SetLastWriteTime(Path.Combine(strDir, "slm-backup1.xml"), Now.AddDays(-1))
+                File.WriteAllText(gstrAppDataFilePath, "damaged")
+                ' The backup dialog lists the newest first; the chosen one replaces the data file.
+                Dim frm As New MainForm
+                Dim listed As New List(Of String)
+                Using New DialogAnswers(Sub(f)
+                                            Dim dlg As SelectBackupFile = DirectCast(f, SelectBackupFile)
+                                            listed.AddRange(dlg.lstBackupFiles.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
+                                            dlg.lstBackupFiles.SelectedIndex = 1
+                                            dlg.cmdOK.PerformClick()
+                                        End Sub)
+                    Assert.True(CallPrivate(frm, "RevertToPreviousDataFileVersion"))
+                End Using
+                Assert.StartsWith("Backup 2:", listed(0))
+                Assert.StartsWith("Backup 1:", listed(1))
+                Assert.Equal(File.ReadAllText(Path.Combine(strDir, "slm-backup1.xml")), File.ReadAllText(gstrAppDataFilePath))
+
+                ' With no data file, declining the backups leaves the shipped file copied in.
+                File.Delete(gstrAppDataFilePath)
+                Dim answers As New DialogAnswers(Sub(f) ClickButton(f, "No"))
+                Using answers
+                    CallPrivate(frm, "FirstRunInitialize")
+                End Using
+                Assert.StartsWith("Whoops, the app's data file", answers.Seen(0))
+                Assert.True(File.Exists(gstrAppDataFilePath))
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWarnsAboutAnUnsavedListAndKeepsTheWindowPlace()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                AddItems(frm, "milk")
+                frm.Location = New Point(40, 30)
+                frm.Size = New Size(900, 600)
+                Dim answers As New DialogAnswers(Sub(f) ClickButton(f, "No"), Sub(f) ClickButton(f, "Yes"))
+                Using answers
+                    frm.Close()
+                    Assert.True(frm.Visible)
+                    frm.Close()
+                End Using
+                Assert.False(frm.Visible)
+                Assert.StartsWith("You haven't saved, printed or sent", answers.Seen(0))
+                Assert.Equal(New Size(900, 600), SLM5.My.MySettings.Default.MainWindowSize)
+                Assert.Equal(New Point(40, 30), SLM5.My.MySettings.Default.MainWindowLocation)
+            End Sub)
+    End Sub
+
+End Class
+
