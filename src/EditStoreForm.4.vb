@@ -172,11 +172,11 @@ Partial Public Class EditStoreForm
    ''' </summary>
    Private Function NumberOfItemsUsing(ByVal ThisQueryType As Integer, ByVal ThisID As Integer) As Integer
       Select Case ThisQueryType
-         Case 1 ' Return count of SL items in this category in a list in any store
+         Case 1 ' Return count of saved lists in this store holding this item
             Dim distinctCategoryItemsListsJoined = From editSavedLists In editSavedLists
                           Join editSavedListItems In editSavedListItems
                           On editSavedLists.Field(Of Integer)("ListID") Equals editSavedListItems.Field(Of Integer)("ListID")
-                          Where editSavedLists.Field(Of Integer)("CategoryID") = ThisID
+                          Where editSavedLists.Field(Of Integer)("StoreID") = gintCurrentStoreID And editSavedListItems.Field(Of Integer)("ItemID") = ThisID And editSavedLists.Field(Of Integer)("ListType") = enumListType.ShoppingList
 
             Return distinctCategoryItemsListsJoined.Select(Function(e) New With {Key .ThisListID = e.editSavedLists.Field(Of Integer)("ListID")}) _
                                       .Count
@@ -190,12 +190,12 @@ Partial Public Class EditStoreForm
             Return distinctCategoryStoresListsJoined.Select(Function(e) New With {Key .ThisListID = e.editSavedLists.Field(Of Integer)("ListID"), .ThisStoreID = e.editSavedLists.Field(Of Integer)("StoreID")}) _
                                       .Count
 
-         Case 3 ' Return count of SL items in this store in any list
+         Case 3 ' Return count of recipes in this store holding this item
 
             Dim distinctStoreItemsListsJoined = From editSavedLists In editSavedLists
                          Join editSavedListItems In editSavedListItems
                          On editSavedLists.Field(Of Integer)("ListID") Equals editSavedListItems.Field(Of Integer)("ListID")
-                         Where editSavedLists.Field(Of Integer)("StoreID") = ThisID
+                         Where editSavedLists.Field(Of Integer)("StoreID") = gintCurrentStoreID And editSavedListItems.Field(Of Integer)("ItemID") = ThisID And editSavedLists.Field(Of Integer)("ListType") = enumListType.Recipe
 
             Return distinctStoreItemsListsJoined.Select(Function(e) New With {Key .ThisListID = e.editSavedLists.Field(Of Integer)("ListID")}) _
                                       .Count

@@ -295,6 +295,14 @@ Partial Public Class EditStoreForm
 
         End If
 
+        ' The item also leaves the lists and recipes saved in this store, as the warning says
+        Dim SavedListItemRows() As DataRow = Nothing
+        If GetRowsContainingSavedListItemsForThisItemInCurrentStore(intItemID, SavedListItemRows) Then
+            For Each listItemRow In SavedListItemRows
+                listItemRow.Delete()
+            Next
+        End If
+
         ' If item is in no other store, remove it from the master list
         DataRows = editItemAisleMappings.Select("ItemID=" & intItemID)
         ' The master item row goes only when no store maps the item any more.

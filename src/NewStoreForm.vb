@@ -59,11 +59,11 @@ Public Class NewStoreForm
     End Sub
 
     ''' <summary>
-    ''' FormClosing runs for every close, so validation applies only when the flag from butOK_Click
-    ''' is set; Cancel and the close box skip it.
+    ''' FormClosing runs for every close, so validation applies only when OK closes the form; Cancel
+    ''' and the close box skip it. (Some runtimes raise FormClosing before butOK_Click.)
     ''' </summary>
     Private Sub NewStoreForm_FormClosing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.FormClosing
-        If Me.booOKClicked Then
+        If Me.booOKClicked Or Me.DialogResult = DialogResult.OK Then
             If strNewStoreName = "" Or strNewStoreCity = "" Then 'Verify required information is entered
                 'If user clicks OK but isn't done entering information, keep form open and highlight blank fields
                 ShowAlert(DIALOG_INFO_FIELDS_MISSING, DIALOG_INFO_FIELDS_TITLE)
@@ -73,6 +73,7 @@ Public Class NewStoreForm
                 ' Cancelling overrides the OK DialogResult of butOK and keeps the dialog open; the
                 ' flag is cleared so a later Cancel is not validated.
                 e.Cancel = True
+                Me.DialogResult = DialogResult.None
 
                 'Highlight required fields if empty when OK clicked
                 If strNewStoreCity = "" Then
@@ -92,6 +93,7 @@ Public Class NewStoreForm
                 'Keep the form from closing
                 Me.booOKClicked = False
                 e.Cancel = True
+                Me.DialogResult = DialogResult.None
 
                 'Highlight the duplicate field
                 HighlightTextBox(txtStoreName, True)

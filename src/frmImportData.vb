@@ -450,10 +450,10 @@ Public Class frmImportData
                   If strName <> "" Then
 
                      'Now deal with the aisle...
-                     strAisleID = TableLookUp(DefinedAisles, "AisleName", strAnAisle, "AisleID")
+                     strAisleID = CStr(GetStoreAisleID(DefinedAisles, strAnAisle))
                      ' A missing or unmatched aisle, including a line with only a name, falls back
                      ' to the store's unknown aisle.
-                     If strAisleID = "" Then
+                     If strAisleID = "0" Then
                         strAnAisle = "?Unknown"
                         strAisleID = intUnknownAisleID
                      End If

@@ -2,7 +2,7 @@ Imports SLM5
 
 Public Class MainWindowTests
 
-    Private Shared Sub SelectStoreItem(ByVal frm As MainForm, ByVal strName As String)
+    Friend Shared Sub SelectStoreItem(ByVal frm As MainForm, ByVal strName As String)
         frm.lstMasterList.SelectedIndex = frm.lstMasterList.FindStringExact(strName)
     End Sub
 
@@ -10,7 +10,7 @@ Public Class MainWindowTests
         Return frm.lstShoppingList.Items.Cast(Of Object)().Select(Function(i) CStr(i.ItemName & "|" & i.ItemComment)).ToList()
     End Function
 
-    Private Shared Sub AddItems(ByVal frm As MainForm, ParamArray names() As String)
+    Friend Shared Sub AddItems(ByVal frm As MainForm, ParamArray names() As String)
         For Each strName As String In names
             SelectStoreItem(frm, strName)
             Click(frm, "lstMasterList_Click")

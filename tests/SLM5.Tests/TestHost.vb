@@ -126,6 +126,22 @@ Public Module TestHost
         button.PerformClick()
     End Sub
 
+    ' Answers a message box with OK, then goes on in the dialog that is still open beneath it.
+    Public Function OkThen(Of T As Form)(ByVal nextStep As Action(Of T)) As Action(Of Form)
+        Return Sub(f)
+                   Dim dialog As T = Application.OpenForms.OfType(Of T)().First()
+                   ClickButton(f, "OK")
+                   ' The next step waits until the message box is gone and the dialog usable again.
+                   Dim timerNext As New System.Windows.Forms.Timer With {.Interval = 50}
+                   AddHandler timerNext.Tick, Sub()
+                                                  If f.Visible OrElse Not dialog.Enabled Then Return
+                                                  timerNext.Dispose()
+                                                  nextStep(dialog)
+                                              End Sub
+                   timerNext.Start()
+               End Sub
+    End Function
+
     ' The text a message box shows, or a form's title.
     Public Function MessageText(ByVal frm As Form) As String
         Dim field As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)

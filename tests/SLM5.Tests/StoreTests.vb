@@ -1,0 +1,132 @@
+Imports SLM5
+
+Public Class StoreTests
+
+    ' Fills the New Store dialog the way a user does: each box is left before OK is clicked.
+    Private Shared Sub FillNewStore(ByVal f As Form, ByVal strName As String, ByVal strCity As String, ByVal rbOption As RadioButton)
+        Dim dlg As NewStoreForm = DirectCast(f, NewStoreForm)
+        dlg.txtStoreName.Text = strName
+        dlg.txtStoreCity.Text = strCity
+        CallPrivate(dlg, "TextBoxes_LostFocus", dlg.txtStoreCity, EventArgs.Empty)
+        If rbOption IsNot Nothing Then rbOption.Checked = True
+        dlg.butOK.PerformClick()
+    End Sub
+
+    ' Creates a store through the main window's New Store job.
+    Friend Shared Sub CreateStore(ByVal frm As MainForm, ByVal strName As String, ByVal strCity As String, ByVal chooseOption As Func(Of NewStoreForm, RadioButton), ParamArray more() As Action(Of Form))
+        Dim answers As New List(Of Action(Of Form)) From {Sub(f) FillNewStore(f, strName, strCity, chooseOption(DirectCast(f, NewStoreForm)))}
+        answers.AddRange(more)
+        Using New DialogAnswers(answers.ToArray())
+            Click(frm, "NewStoreMenuItem_Click")
+        End Using
+    End Sub
+
+    Private Shared Function AislesOf(ByVal intStoreID As Integer) As List(Of String)
+        Return DefinedAisles.Select("StoreID=" & intStoreID, "Sequence").Select(Function(r) CStr(r("AisleName"))).ToList()
+    End Function
+
+    <Fact>
+    Public Sub CreateStoreChecksTheFieldsAndBuildsTheStore()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                Dim booNameMarked As Boolean
+                Dim answers As New DialogAnswers(
+                    Sub(f) FillNewStore(f, "", "Shelbyville", Nothing),
+                    OkThen(Of NewStoreForm)(Sub(dlg)
+                                                booNameMarked = dlg.txtStoreName.BackColor <> SystemColors.Window
+                                                FillNewStore(dlg, "Corner Market", "Shelbyville", Nothing)
+                                            End Sub),
+                    OkThen(Of NewStoreForm)(Sub(dlg) FillNewStore(dlg, "Second Shop", "Shelbyville", dlg.rbIncludeAisles)))
+                Using answers
+                    Click(frm, "NewStoreMenuItem_Click")
+                End Using
+                Assert.StartsWith("The Store Name and City fields must both be filled in", answers.Seen(1))
+                Assert.StartsWith("An existing store already has the Store Name", answers.Seen(2))
+                Assert.True(booNameMarked)
+                ' The copy keeps the aisles and items, and becomes the current store.
+                Assert.Equal("Second Shop - Shopping List Manager", frm.Text)
+                Assert.Equal(2, gintCurrentStoreID)
+                Assert.Equal(2, SLM5.My.MySettings.Default.LastUsedStore)
+                Assert.Equal(AislesOf(1), AislesOf(2))
+                Assert.Equal(183, ItemAisleMappings.Select("StoreID=2").Length)
+                ' Without its aisles, every item goes to the one aisle "?Unknown".
+                CreateStore(frm, "Third Shop", "Ogdenville", Function(d) d.rbDontIncludeAisles)
+                Assert.Equal({"?Unknown"}, AislesOf(3))
+                Assert.Equal(183, ItemAisleMappings.Select("StoreID=3 AND AisleID=" & GetStoreUnknownAisleID()).Length)
+                CreateStore(frm, "Fourth Shop", "Ogdenville", Function(d) d.rbDefaultItems)
+                Assert.Equal("?Unknown", AislesOf(4).Last())
+                Assert.Equal(Enumerable.Range(1, 20).Select(Function(n) CStr(n)), AislesOf(4).Take(20))
+                Assert.Equal(183, frm.lstMasterList.Items.Count)
+                Assert.Contains("<StoreName>Fourth Shop</StoreName>", File.ReadAllText(gstrAppDataFilePath))
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SelectAnotherStoreWarnsAboutTheListAndKeepsTheChoice()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                Dim answers As New DialogAnswers(Sub(f) ClickButton(f, "OK"))
+                Using answers
+                    Click(frm, "butSelectStore_Click")
+                End Using
+                Assert.StartsWith("You are currently using the only defined store", answers.Seen(0))
+                MainWindowTests.AddItems(frm, "milk")
+                CreateStore(frm, "Second Shop", "Shelbyville", Function(d) d.rbEmptyStore, Sub(f) f.Close())
+                Assert.Equal(0, frm.lstMasterList.Items.Count)
+                Dim selecting As New DialogAnswers(
+                    Sub(f) ClickButton(f, "Yes"),
+                    Sub(f)
+                        Dim dlg As SelectStoreForm = DirectCast(f, SelectStoreForm)
+                        dlg.lstvStores.Items.Cast(Of ListViewItem)().First(Function(i) i.Text.StartsWith("Corner Market")).Selected = True
+                        dlg.butOK.PerformClick()
+                    End Sub)
+                Using selecting
+                    Click(frm, "butSelectStore_Click")
+                End Using
+                Assert.StartsWith("You are currently working on a shopping list.", selecting.Seen(0))
+                Assert.Equal("Corner Market - Shopping List Manager", frm.Text)
+                Assert.Equal(183, frm.lstMasterList.Items.Count)
+                Assert.Equal(1, SLM5.My.MySettings.Default.LastUsedStore)
+                Assert.Equal(1, frm.lstShoppingList.Items.Count)
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAStoreRemovesItsRows()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                Dim only As New DialogAnswers(Sub(f) ClickButton(f, "OK"))
+                Using only
+                    Click(frm, "DeleteAStoreMenuItem_Click")
+                End Using
+                Assert.StartsWith("You are currently using the only defined store - there are no other stores to delete.", only.Seen(0))
+                CreateStore(frm, "Second Shop", "Shelbyville", Function(d) d.rbIncludeAisles)
+                Dim deleting As New DialogAnswers(
+                    Sub(f)
+                        DirectCast(f, DeleteStoreForm).lstvStores.Items(0).Selected = True
+                        DirectCast(f, DeleteStoreForm).butDelete.PerformClick()
+                    End Sub,
+                    Sub(f) ClickButton(f, "Yes"))
+                Using deleting
+                    Click(frm, "DeleteAStoreMenuItem_Click")
+                End Using
+                Assert.StartsWith("You are about to delete ""Corner Market (Springfield)""", deleting.Seen(1))
+                Dim strSaved As String = File.ReadAllText(gstrAppDataFilePath)
+                Assert.DoesNotContain("Corner Market", strSaved)
+                For Each table As DataTable In {StoreInfo, DefinedAisles, ItemAisleMappings, CategoryStoreMappings}
+                    Assert.Empty(table.Select("StoreID=1"))
+                Next
+                Assert.Equal(183, MasterListItems.Rows.Count)
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+End Class
