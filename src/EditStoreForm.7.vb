@@ -607,7 +607,7 @@ Partial Public Class EditStoreForm
 
     Private Sub Aisle_Add_Via_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles comboAfter.KeyPress, comboBefore.KeyPress, txtAisle.KeyPress
         If e.KeyChar = Chr(13) Then
-            If butItemAdd.Enabled = True Then
+            If butAisleAdd.Enabled = True Then
                 AddAisle()
                 ' trap the keystroke
                 e.Handled = True

@@ -48,7 +48,7 @@ Public Module TestHost
         thread.SetApartmentState(ApartmentState.STA)
         thread.Start()
         thread.Join()
-        If exFailure IsNot Nothing Then Throw New Exception(exFailure.ToString(), exFailure)
+        If exFailure IsNot Nothing Then Throw New Exception(exFailure.ToString() & vbCrLf & String.Join(vbCrLf, lstUnexpected), exFailure)
         If lstUnexpected.Count > 0 Then Throw New Exception("Unexpected dialog: " & String.Join(" / ", lstUnexpected))
     End Sub
 
@@ -176,7 +176,14 @@ Public Module TestHost
             If answers.Count = 0 Then Throw New InvalidOperationException("Unexpected dialog: " & MessageText(dialog))
             ' Answered after the tick, so that a dialog the answer opens can be answered too.
             Dim answer As Action(Of Form) = answers.Dequeue()
-            dialog.BeginInvoke(answer, dialog)
+            dialog.BeginInvoke(New Action(Sub()
+                                              Try
+                                                  answer(dialog)
+                                              Catch ex As Exception
+                                                  lstUnexpected.Add("answer failed: " & ex.ToString())
+                                                  dialog.Close()
+                                              End Try
+                                          End Sub))
         End Sub
 
         Public ReadOnly Property AllAnswered As Boolean
