@@ -129,4 +129,54 @@ Public Class StoreTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ExportThenImportTheItemsIntoAnotherStore()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                Dim exported As New DialogAnswers(Sub(f) ClickButton(f, "No"))
+                Using exported
+                    Click(frm, "ExportStoreDataMenuItem_Click")
+                End Using
+                Dim strCsv As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Corner Market.csv")
+                Assert.Contains(strCsv, exported.Seen(0))
+                Dim lines() As String = File.ReadAllLines(strCsv)
+                Assert.Equal("ItemName,AisleName,CategoryName", lines(0))
+                Assert.Contains("""cheese, cottage"",4,Dairy", lines)
+                Assert.Equal(184, lines.Length)
+
+                CreateStore(frm, "Second Shop", "Shelbyville", Function(d) d.rbEmptyStore, Sub(f) f.Close())
+                ' The new store has the aisles 1-20 but not the categories' items; the import maps them.
+                Using New DialogAnswers(Sub(f)
+                                            Dim dlg As frmImportData = DirectCast(f, frmImportData)
+                                            dlg.txtItemsFile.Text = strCsv
+                                            Click(dlg, "cmdLoadCSVItems_Click")
+                                            dlg.cmdOK.PerformClick()
+                                        End Sub)
+                    Click(frm, "ImportStoreDataMenuItem_Click")
+                End Using
+                ' The header line comes in as an item too, as the import reads every line.
+                Assert.Equal(184, frm.lstMasterList.Items.Count)
+                Dim intCheese As Integer = CInt(TableLookUp(MasterListItems, "ItemName", "cheese, cottage", "ItemID"))
+                Dim mapping As DataRow = ItemAisleMappings.Select("StoreID=2 AND ItemID=" & intCheese).Single()
+                Assert.Equal("4", TableLookUp(DefinedAisles, "AisleID", mapping("AisleID"), "AisleName"))
+                Assert.Equal(2, CInt(TableLookUp(DefinedAisles, "AisleID", mapping("AisleID"), "StoreID")))
+                Assert.Equal(367, ItemAisleMappings.Rows.Count)
+
+                ' A file that does not exist is reported.
+                Dim missing As New DialogAnswers(Sub(f)
+                                                     DirectCast(f, frmImportData).txtItemsFile.Text = strCsv & ".gone"
+                                                     Click(f, "cmdLoadCSVItems_Click")
+                                                     f.Close()
+                                                 End Sub,
+                                                 Sub(f) ClickButton(f, "OK"))
+                Using missing
+                    Click(frm, "ImportStoreDataMenuItem_Click")
+                End Using
+                Assert.Equal("The specified CSV file does not exist.", missing.Seen(1))
+                frm.Dispose()
+            End Sub)
+    End Sub
+
 End Class

@@ -16,6 +16,7 @@ Public Module TestHost
         Directory.CreateDirectory(strHome)
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", strHome)
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", strHome)
+        Environment.SetEnvironmentVariable("HOME", strHome)
         Return strHome
     End Function
 
