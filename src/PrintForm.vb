@@ -462,7 +462,9 @@ Public Class PrintForm
         SetMouseCursor(Me, 1)
         SetUpPrintJob()
 
-        ' Set normal view for the current window
+        ' Set normal view for the current window; the preview's own print controller is undone
+        ' afterwards, so a later Print goes to the printer.
+        Dim OriginalPrintController As Drawing.Printing.PrintController = ThisPD.PrintController
         PrintPreviewDialog1.Document = ThisPD
         ppdlg = PrintPreviewDialog1
         With ppdlg
@@ -482,6 +484,7 @@ Public Class PrintForm
             End Try
         End With
 
+        ThisPD.PrintController = OriginalPrintController
         'Reset properties
         PrintJobHouseCleaning()
     End Sub

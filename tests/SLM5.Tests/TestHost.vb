@@ -146,7 +146,10 @@ Public Module TestHost
     ' The text a message box shows, or a form's title.
     Public Function MessageText(ByVal frm As Form) As String
         Dim field As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-        Return If(field Is Nothing, frm.Text, CStr(field.GetValue(frm)))
+        If field IsNot Nothing Then Return CStr(field.GetValue(frm))
+        ' The confirmation (FlashMessage) shows its text in a label.
+        Dim label As Control = AllControls(frm).FirstOrDefault(Function(c) c.Name = "lblMsg")
+        Return If(label Is Nothing, frm.Text, label.Text)
     End Function
 
     ''' <summary>
