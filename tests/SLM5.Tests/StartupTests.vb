@@ -32,4 +32,21 @@ Public Class StartupTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SettingsKeepTheirDefaultsThroughASaveAndTheNextStart()
+        OnUiThread(
+            Sub()
+                Dim settings As SLM5.My.MySettings = SLM5.My.MySettings.Default
+                settings.Save()
+                File.Delete(Configuration.ConfigurationManager.OpenExeConfiguration(Configuration.ConfigurationUserLevel.PerUserRoamingAndLocal).FilePath)
+                settings.Reload()
+                settings.LastUsedStore = 1
+                settings.Save()
+                settings.Reload()
+                Assert.Equal("pounds", settings.Unit0)
+                Assert.Equal(587, settings.Mail_Server_Port)
+                Assert.Equal("Always Ask", settings.Add_Extra_Items)
+            End Sub)
+    End Sub
+
 End Class
