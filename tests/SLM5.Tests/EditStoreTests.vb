@@ -27,10 +27,7 @@ Public Class EditStoreTests
                 NewUserData()
                 Dim frm As MainForm = StartMainForm()
                 MainWindowTests.AddItems(frm, "milk", "eggs")
-                Using New DialogAnswers(Sub(f)
-                                            DirectCast(f, SaveListForm).txtListName.Text = "Weekly"
-                                            DirectCast(f, SaveListForm).butOK.PerformClick()
-                                        End Sub)
+                Using New DialogAnswers(SaveListAs("Weekly"))
                     Click(frm, "SaveCurrentListMenuItem_Click")
                 End Using
                 Dim dialogs As DialogAnswers = EditStore(frm,

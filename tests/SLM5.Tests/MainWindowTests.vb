@@ -179,19 +179,12 @@ Public Class MainWindowTests
                 ' After a restart the list is there and inserts with its comment.
                 dSet = New DataSet
                 frm = StartMainForm()
-                Using New DialogAnswers(Sub(f)
-                                            Dim dlg As SelectSavedListRecipe = DirectCast(f, SelectSavedListRecipe)
-                                            dlg.lstSavedLists.SelectedIndex = 0
-                                            dlg.cmdOK.PerformClick()
-                                        End Sub)
+                Using New DialogAnswers(PickFirstSaved)
                     Click(frm, "InsertSavedListMenuItem_Click")
                 End Using
                 Assert.Equal({"eggs|", "milk|2 l"}, ShoppingList(frm).OrderBy(Function(s) s))
 
-                Using New DialogAnswers(Sub(f)
-                                            DirectCast(f, SelectSavedListRecipe).lstSavedLists.SelectedIndex = 0
-                                            DirectCast(f, SelectSavedListRecipe).cmdOK.PerformClick()
-                                        End Sub,
+                Using New DialogAnswers(PickFirstSaved,
                                         Sub(f) ClickButton(f, "Yes"))
                     Click(frm, "DeleteSavedListMenuItem_Click")
                 End Using
@@ -222,17 +215,11 @@ Public Class MainWindowTests
                 Assert.Equal(2, CInt(SavedLists.Rows(0)("ListType")))
                 gbooShowWarningMessages = False
                 Click(frm, "butClearList_Click")
-                Using New DialogAnswers(Sub(f)
-                                            DirectCast(f, SelectSavedListRecipe).lstSavedLists.SelectedIndex = 0
-                                            DirectCast(f, SelectSavedListRecipe).cmdOK.PerformClick()
-                                        End Sub)
+                Using New DialogAnswers(PickFirstSaved)
                     Click(frm, "InsertRecipeMenuItem_Click")
                 End Using
                 Assert.Equal({"eggs|", "flour, white|"}, ShoppingList(frm).OrderBy(Function(s) s))
-                Using New DialogAnswers(Sub(f)
-                                            DirectCast(f, SelectSavedListRecipe).lstSavedLists.SelectedIndex = 0
-                                            DirectCast(f, SelectSavedListRecipe).cmdOK.PerformClick()
-                                        End Sub,
+                Using New DialogAnswers(PickFirstSaved,
                                         Sub(f) ClickButton(f, "Yes"))
                     Click(frm, "DeletedSavedRecipeMenuItem_Click")
                 End Using
@@ -249,10 +236,7 @@ Public Class MainWindowTests
                 NewUserData()
                 Dim frm As MainForm = StartMainForm()
                 AddItems(frm, "milk")
-                Using New DialogAnswers(Sub(f)
-                                            DirectCast(f, SaveListForm).txtListName.Text = "Basics"
-                                            DirectCast(f, SaveListForm).butOK.PerformClick()
-                                        End Sub)
+                Using New DialogAnswers(SaveListAs("Basics"))
                     Click(frm, "SaveCurrentListMenuItem_Click")
                 End Using
                 StoreInfo.Rows(0)("DefaultSavedList") = "Basics"

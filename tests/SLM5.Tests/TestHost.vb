@@ -127,6 +127,21 @@ Public Module TestHost
         button.PerformClick()
     End Sub
 
+    ' Picks the first list or recipe in the Select a Saved List / Recipe dialog.
+    Public ReadOnly PickFirstSaved As Action(Of Form) =
+        Sub(f)
+            DirectCast(f, SelectSavedListRecipe).lstSavedLists.SelectedIndex = 0
+            DirectCast(f, SelectSavedListRecipe).cmdOK.PerformClick()
+        End Sub
+
+    ' Names the list in the Save List dialog and saves it.
+    Public Function SaveListAs(ByVal strName As String) As Action(Of Form)
+        Return Sub(f)
+                   DirectCast(f, SaveListForm).txtListName.Text = strName
+                   DirectCast(f, SaveListForm).butOK.PerformClick()
+               End Sub
+    End Function
+
     ' Answers a message box with OK, then goes on in the dialog that is still open beneath it.
     Public Function OkThen(Of T As Form)(ByVal nextStep As Action(Of T)) As Action(Of Form)
         Return Sub(f)
