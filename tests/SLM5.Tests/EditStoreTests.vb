@@ -110,4 +110,34 @@ Public Class EditStoreTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AddExistingItemsFromAnotherStore()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                StoreTests.CreateStore(frm, "Second Shop", "Shelbyville", Function(d) d.rbEmptyStore, Sub(f) f.Close())
+                frm.Dispose()
+                dSet = New DataSet
+                frm = StartMainForm()
+                Dim booButtonShown As Boolean
+                Dim dialogs As DialogAnswers = EditStore(frm,
+                    Sub(dlg)
+                        booButtonShown = dlg.butAddExistingItems.Visible
+                        Click(dlg, "butAddExistingItems_Click")
+                        dlg.butOK.PerformClick()
+                    End Sub,
+                    Sub(f)
+                        DirectCast(f, SelectItemsForm).butSelectAll.PerformClick()
+                        DirectCast(f, SelectItemsForm).butOK.PerformClick()
+                    End Sub,
+                    Sub(f) ClickButton(f, "OK"))
+                Assert.True(booButtonShown)
+                Assert.StartsWith("Successfully added 183 items", dialogs.Seen(2))
+                Assert.Equal(183, ItemAisleMappings.Select("StoreID=2 AND AisleID=" & GetStoreUnknownAisleID()).Length)
+                Assert.Equal(183, frm.lstMasterList.Items.Count)
+                frm.Dispose()
+            End Sub)
+    End Sub
+
 End Class
