@@ -191,6 +191,7 @@ Public Module TestHost
             answered.Add(dialog)
             ' A default form instance is shown again after it closes.
             AddHandler dialog.FormClosed, Sub() answered.Remove(dialog)
+            AddHandler dialog.VisibleChanged, Sub() If Not dialog.Visible Then answered.Remove(dialog)
             Seen.Add(MessageText(dialog))
             If answers.Count = 0 Then Throw New InvalidOperationException("Unexpected dialog: " & MessageText(dialog))
             ' Answered after the tick, so that a dialog the answer opens can be answered too.
