@@ -170,7 +170,7 @@ Partial Public Class EditStoreForm
                                    DIALOG_SUCCESSFULLY_ADDED_ITEMS_TITLE_SINGULAR)
                     Else
                         ShowMessageBox(DIALOG_SUCCESSFULLY_ADDED_ITEMS1 & intCheckedCount & DIALOG_SUCCESSFULLY_ADDED_ITEMS2_PLURAL,
-                                   DIALOG_SUCCESSFULLY_ADDED_ITEMS_TITLE_SINGULAR)
+                                   DIALOG_SUCCESSFULLY_ADDED_ITEMS_TITLE_PLURAL)
                     End If
 
                 End If

@@ -419,34 +419,35 @@ Partial Public Class EditStoreForm
         TargetLogItem.Selected = True
         TargetLogItem.EnsureVisible()
 
-        ' The checklist entry is found by exact name, not by list index. comboCategory below is
-        ' moved using that same index, so the checklist and the combo must keep one order.
+        ' The checklist entry is found by exact name, not by list index.
         intIndex = chklistCategories.FindStringExact(strCategoryName)
         strCategoryAssignItems = CStr(chklistCategories.Items(intIndex))
         enumAssign = chklistCategories.GetItemCheckState(intIndex)
         booSuspendItemCheck = True
         If booUp Then
             ' Moving up, inserting the copy at intIndex - 1 pushes the original to intIndex + 1,
-            ' which is the entry removed next. The check state was read before either step, so it
-            ' carries over to the copy.
+            ' which is the entry removed next. The check state was read before either step, and
+            ' is set on the copy after the removal (Mono clears the tick of an equal entry then).
             chklistCategories.Items.Insert(intIndex - 1, strCategoryAssignItems)
-            chklistCategories.SetItemCheckState(intIndex - 1, enumAssign)
             chklistCategories.Items.RemoveAt(intIndex + 1)
+            chklistCategories.SetItemCheckState(intIndex - 1, enumAssign)
         Else
             ' Moving down, the copy is inserted before the original is removed, so it goes two
             ' places on and ends one lower once the original is gone. For A,B,C moving B (index
             ' 1): inserting at 3 gives A,B,C,B, and removing index 1 gives A,C,B.
             chklistCategories.Items.Insert(intIndex + 2, strCategoryAssignItems)
-            chklistCategories.SetItemCheckState(intIndex + 2, enumAssign)
             chklistCategories.Items.RemoveAt(intIndex)
+            chklistCategories.SetItemCheckState(intIndex + 1, enumAssign)
         End If
         booSuspendItemCheck = False
 
-        comboCategory.Items.RemoveAt(intIndex)
-        If booUp Then
-            comboCategory.Items.Insert(intIndex - 1, strCategoryAssignItems)
-        Else
-            comboCategory.Items.Insert(intIndex + 1, strCategoryAssignItems)
+        ' comboCategory holds only this store's categories: the entry changes places with the
+        ' neighbour it passed in the checklist (now at intIndex), when both are in the combo.
+        Dim intComboIndex As Integer = comboCategory.FindStringExact(strCategoryName)
+        Dim intNeighbourIndex As Integer = comboCategory.FindStringExact(CStr(chklistCategories.Items(intIndex)))
+        If intComboIndex <> -1 And intNeighbourIndex <> -1 Then
+            comboCategory.Items.RemoveAt(intComboIndex)
+            comboCategory.Items.Insert(intNeighbourIndex, strCategoryAssignItems)
         End If
 
         RegenerateCategorySequences()
@@ -601,10 +602,15 @@ Partial Public Class EditStoreForm
         ' The checklist is searched by the old name, so this must run after that name is captured
         ' and before anything else renames the entry.
         intCheckItem = chklistCategories.FindStringExact(strOldCategoryName)
+        ' Mono clears the tick of an entry that is replaced, so the state is put back.
+        Dim enumAssign As CheckState = chklistCategories.GetItemCheckState(intCheckItem)
+        booSuspendItemCheck = True
         chklistCategories.Items.Item(intCheckItem) = strTrimmedCategoryName
-        ' comboCategory is renamed at the checklist's index, which relies on both holding the
-        ' categories in the same order.
-        comboCategory.Items.Item(intCheckItem) = strTrimmedCategoryName
+        chklistCategories.SetItemCheckState(intCheckItem, enumAssign)
+        booSuspendItemCheck = False
+        ' comboCategory holds only this store's categories, so its entry is found by name too.
+        intCheckItem = comboCategory.FindStringExact(strOldCategoryName)
+        If intCheckItem <> -1 Then comboCategory.Items.Item(intCheckItem) = strTrimmedCategoryName
         With lstMasterList ' replace the old category with the new
             If .Items.Count > 0 Then
                 For intLoopIndex = 0 To .Items.Count - 1
@@ -642,9 +648,8 @@ Partial Public Class EditStoreForm
             If intNumberOfItems <= 1 OrElse UserAnsweredAlertYes(intNumberOfItems & DIALOG_CONFIRM_REMOVE_CATEGORY1 _
             & strCategoryName & DIALOG_CONFIRM_REMOVE_CATEGORY2, DIALOG_CONFIRM_REMOVE_CATEGORY_TITLE) Then
                 .Items.RemoveAt(intIndex)
-                ' From here intIndex is the position in chklistCategories. It is reused both to
-                ' reselect in lstCategories and to remove from comboCategory, so all three lists
-                ' must keep the same order.
+                ' From here intIndex is the position in chklistCategories. It is reused to
+                ' reselect in lstCategories, which keeps the same order.
                 intIndex = chklistCategories.FindStringExact(strCategoryName)
                 chklistCategories.Items.RemoveAt(intIndex)
                 intNewlySelectedCategory = .Items.Count
@@ -655,7 +660,9 @@ Partial Public Class EditStoreForm
                 Else
                     ClearCategory()
                 End If
-                comboCategory.Items.RemoveAt(intIndex)
+                ' comboCategory holds only this store's categories, so its entry is found by name.
+                intIndex = comboCategory.FindStringExact(strCategoryName)
+                If intIndex <> -1 Then comboCategory.Items.RemoveAt(intIndex)
 
                 ' Now remove its mentions elsewhere.
 

@@ -253,6 +253,8 @@ Partial Public Class MainForm
 
         ' restore the saved window location and size
         If Not My.Settings.MainWindowLocation.X <= 0 And Not My.Settings.MainWindowLocation.Y <= 0 Then
+            ' Manual, so that the designer's CenterScreen is not applied after Load (as Mono does).
+            Me.StartPosition = FormStartPosition.Manual
             Me.Location = My.Settings.MainWindowLocation
         End If
         ' A saved height of zero or less keeps the designer size.

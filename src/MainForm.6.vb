@@ -224,6 +224,8 @@ Partial Public Class MainForm
         Dim strComment As String = ""
         Dim strNewComment As String = ""
         Dim strSelectedCommentInitial As String = ""
+        ' Kept here, since a hidden form's label reports Visible = False after ShowDialog returns.
+        Dim booWarningShown As Boolean = False
         With CommentForm
             .lblWarning.Visible = False
             .butRemove.Text = REMOVE_COMMENT
@@ -259,6 +261,7 @@ Partial Public Class MainForm
                         If strComment <> strSelectedCommentInitial Then
                             strComment = ""
                             .lblWarning.Visible = True
+                            booWarningShown = True
                             .butRemove.Text = REMOVE_ALL_COMMENTS
                             .butRemove.Visible = True
                             Exit For
@@ -311,7 +314,7 @@ Partial Public Class MainForm
                             End If
                             For i = 0 To intSelectedCount - 1
                                 intIndex = intSelectedIndex(i)
-                                If Not .lblWarning.Visible And objResult = Windows.Forms.DialogResult.Yes Then
+                                If Not booWarningShown And objResult = Windows.Forms.DialogResult.Yes Then
                                     strComment = lstShoppingList.Items.Item(intIndex).ItemComment
                                     If strComment = "" Then
                                         strNewComment = STR_COUPON

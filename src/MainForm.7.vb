@@ -538,6 +538,7 @@ Partial Public Class MainForm
 
                     ' The store row is added last, after all the rows that point to its StoreID.
                     StoreInfo.Rows.Add(drNewRow)
+                    gintNumberOfStores = StoreInfo.Select().Length
 
                     ' Avoid code later on by checking for abort state of data file here:
                     If AbortAfterUnsuccessfulDataFileBackup(Me) Then

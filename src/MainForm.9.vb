@@ -198,6 +198,8 @@ Partial Public Class MainForm
         Try
             '27Nov14
             DeleteAllThisStoreRows(StoreInfo, intThisStoreID)
+            ' Select leaves out the rows just marked deleted.
+            gintNumberOfStores = StoreInfo.Select().Length
             DeleteAllThisStoreRows(DefinedAisles, intThisStoreID)
             DeleteAllThisStoreRows(CategoryStoreMappings, intThisStoreID)
 

@@ -1036,7 +1036,7 @@ repeat:                                         'Embedded repeat [since font siz
 
             'Starting HTML for HTML files, emails and the clipboard
             strHTML = "<html>" & ControlChars.NewLine & "<head>" & ControlChars.NewLine & "<title>"
-            strHTML &= gstrCurrentStoreName & TITLE_SHOPPING_LIST & "-" & ShortDate(Today) & CStr(intNumItems) & " " & "Items" & "</title>" & vbNewLine
+            strHTML &= gstrCurrentStoreName & TITLE_SHOPPING_LIST & "-" & ShortDate(Today) & " | " & CStr(intNumItems) & " " & "Items" & "</title>" & vbNewLine
             ' The topborder class is put on cells that start a new group when separators are on.
             strHTML &= "<style>.topborder {border-top: thin solid;}</style>" & vbNewLine
             strHTML &= "</head>" & ControlChars.NewLine

@@ -59,7 +59,9 @@ Public Class SelectBackupFile
     End Sub
 
     Private Sub SelectBackupFile_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
-        ' Given the descending sort, index 0 is the most recently saved file.
+        ' Given the descending sort, index 0 is the most recently saved file. Mono raises Shown even
+        ' after Load has closed the empty dialog.
+        If lstBackupFiles.Items.Count = 0 Then Return
         lstBackupFiles.SetSelected(0, True)
         lstBackupFiles.Focus()
     End Sub

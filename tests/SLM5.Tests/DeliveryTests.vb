@@ -153,6 +153,7 @@ Public Class DeliveryTests
                 Dim strEml As String = Directory.GetFiles(strMail).Single(Function(p) Not before.Contains(p))
                 Dim strMessage As String = File.ReadAllText(strEml)
                 Assert.Contains("Subject: Corner Market - Shopping List (10 items)", strMessage)
+                Assert.Contains("<title>Corner Market - Shopping List-" & ShortDate(Today) & " | 10 Items</title>", strMessage)
                 Assert.Contains("X-Envelope-To: <shopper@mail.example>", strMessage)
                 Assert.Equal("shopper@mail.example", SLM5.My.MySettings.Default.Last_Delivery_Email)
                 Assert.NotEqual("app password", SLM5.My.MySettings.Default.Mail_Account_Password)

@@ -110,17 +110,54 @@ Public Class EditStoreTests
             End Sub)
     End Sub
 
+    Private Shared Function Entries(ByVal items As IEnumerable) As List(Of String)
+        Return items.Cast(Of Object)().Select(Function(i) i.ToString()).ToList()
+    End Function
+
+    <Fact>
+    Public Sub CategoryEditsKeepTheItemsTabListToThisStoresCategories()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                Dim combo As New List(Of String)
+                Dim expected As New List(Of String)
+                EditStore(frm,
+                    Sub(dlg)
+                        dlg.TabControlEditStore.SelectedIndex = 2
+                        dlg.chklistCategories.SetItemChecked(dlg.chklistCategories.FindStringExact("Snack Foods"), False)
+                        SelectRow(dlg.lstCategories, "Dairy")
+                        dlg.txtCategoryName.Text = "Milk & Cheese"
+                        Click(dlg, "butCategoryUpdate_Click")
+                        ' Up past the unticked Snack Foods, then Deli down past Health & Beauty.
+                        Click(dlg, "butCategoryMoveUp_Click")
+                        SelectRow(dlg.lstCategories, "Deli")
+                        Click(dlg, "butCategoryMoveDown_Click")
+                        SelectRow(dlg.lstCategories, "Fish")
+                        Click(dlg, "butCategoryRemove_Click")
+                        combo = Entries(dlg.comboCategory.Items)
+                        expected = Entries(dlg.chklistCategories.CheckedItems)
+                        dlg.butOK.PerformClick()
+                    End Sub,
+                    Sub(f) ClickButton(f, "Yes"),
+                    Sub(f) ClickButton(f, "Yes"))
+                expected.Add("(none)")
+                Assert.Equal(expected, combo)
+                Assert.Equal({"Home & Garden", "Milk & Cheese", "Breakfast Foods", "Merchandise", "Health & Beauty", "Deli", "Electrical"}, combo.Skip(6).Take(7))
+                frm.Dispose()
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub AddExistingItemsFromAnotherStore()
         OnUiThread(
             Sub()
                 NewUserData()
                 Dim frm As MainForm = StartMainForm()
+                ' The button shows as soon as a second store exists, and hides again after a delete.
                 StoreTests.CreateStore(frm, "Second Shop", "Shelbyville", Function(d) d.rbEmptyStore, Sub(f) f.Close())
-                frm.Dispose()
-                dSet = New DataSet
-                frm = StartMainForm()
                 Dim booButtonShown As Boolean
+                Dim strTitle As String = ""
                 Dim dialogs As DialogAnswers = EditStore(frm,
                     Sub(dlg)
                         booButtonShown = dlg.butAddExistingItems.Visible
@@ -131,11 +168,27 @@ Public Class EditStoreTests
                         DirectCast(f, SelectItemsForm).butSelectAll.PerformClick()
                         DirectCast(f, SelectItemsForm).butOK.PerformClick()
                     End Sub,
-                    Sub(f) ClickButton(f, "OK"))
+                    Sub(f)
+                        strTitle = f.Text
+                        ClickButton(f, "OK")
+                    End Sub)
                 Assert.True(booButtonShown)
                 Assert.StartsWith("Successfully added 183 items", dialogs.Seen(2))
+                Assert.Equal("Items Added", strTitle)
                 Assert.Equal(183, ItemAisleMappings.Select("StoreID=2 AND AisleID=" & GetStoreUnknownAisleID()).Length)
                 Assert.Equal(183, frm.lstMasterList.Items.Count)
+                Using New DialogAnswers(Sub(f)
+                                            DirectCast(f, DeleteStoreForm).lstvStores.Items(0).Selected = True
+                                            DirectCast(f, DeleteStoreForm).butDelete.PerformClick()
+                                        End Sub,
+                                        Sub(f) ClickButton(f, "Yes"))
+                    Click(frm, "DeleteAStoreMenuItem_Click")
+                End Using
+                EditStore(frm, Sub(dlg)
+                                   booButtonShown = dlg.butAddExistingItems.Visible
+                                   dlg.butCancel.PerformClick()
+                               End Sub)
+                Assert.False(booButtonShown)
                 frm.Dispose()
             End Sub)
     End Sub

@@ -59,12 +59,16 @@ Public Class MainWindowTests
                                             DirectCast(f, CommentForm).txtComment.Text = "large"
                                             DirectCast(f, CommentForm).butOK.PerformClick()
                                         End Sub,
-                                        Sub(f) DirectCast(f, CommentForm).butCoupon.PerformClick())
+                                        Sub(f)
+                                            ' The comments differ, so the warning says all get the new one.
+                                            DirectCast(f, CommentForm).txtComment.Text = "weekly"
+                                            DirectCast(f, CommentForm).butCoupon.PerformClick()
+                                        End Sub)
                     Click(frm, "butComment_Click")
                     SelectOnly(frm, "milk", "eggs")
                     Click(frm, "butComment_Click")
                 End Using
-                Assert.Equal({"eggs|COUPON", "milk|large, COUPON"}, ShoppingList(frm).OrderBy(Function(s) s))
+                Assert.Equal({"eggs|weekly, COUPON", "milk|weekly, COUPON"}, ShoppingList(frm).OrderBy(Function(s) s))
                 SelectOnly(frm, "milk", "eggs")
                 Using New DialogAnswers(Sub(f) DirectCast(f, CommentForm).butRemove.PerformClick())
                     Click(frm, "butComment_Click")
@@ -282,6 +286,16 @@ Public Class MainWindowTests
                 End Using
                 Assert.StartsWith("Whoops, the app's data file", answers.Seen(0))
                 Assert.True(File.Exists(gstrAppDataFilePath))
+
+                ' With no backups left the dialog says so and returns no file.
+                For Each strBackup As String In Directory.GetFiles(strDir, "slm-backup?.xml")
+                    File.Delete(strBackup)
+                Next
+                Dim none As New DialogAnswers(Sub(f) ClickButton(f, "OK"))
+                Using none
+                    Assert.False(CallPrivate(frm, "RevertToPreviousDataFileVersion"))
+                End Using
+                Assert.Equal({"No valid backup app data files available."}, none.Seen)
                 frm.Dispose()
             End Sub)
     End Sub
@@ -293,7 +307,7 @@ Public Class MainWindowTests
                 NewUserData()
                 Dim frm As MainForm = StartMainForm()
                 AddItems(frm, "milk")
-                frm.Location = New Point(40, 30)
+                frm.Location = New Point(400, 300)
                 frm.Size = New Size(900, 600)
                 Dim answers As New DialogAnswers(Sub(f) ClickButton(f, "No"), Sub(f) ClickButton(f, "Yes"))
                 Using answers
@@ -304,7 +318,12 @@ Public Class MainWindowTests
                 Assert.False(frm.Visible)
                 Assert.StartsWith("You haven't saved, printed or sent", answers.Seen(0))
                 Assert.Equal(New Size(900, 600), SLM5.My.MySettings.Default.MainWindowSize)
-                Assert.Equal(New Point(40, 30), SLM5.My.MySettings.Default.MainWindowLocation)
+                Assert.Equal(New Point(400, 300), SLM5.My.MySettings.Default.MainWindowLocation)
+                ' The next start opens the window where it was.
+                dSet = New DataSet
+                Dim frmNext As MainForm = StartMainForm()
+                Assert.Equal(New Rectangle(400, 300, 900, 600), frmNext.Bounds)
+                frmNext.Dispose()
             End Sub)
     End Sub
 
