@@ -3,4 +3,5 @@
 set -e
 cd "$(dirname "$0")"
 bash scripts/services.sh
+export PATH="$PWD/stubs/Explorer:$PATH"
 MONO_IOMAP=all xvfb-run -a dotnet test tests/SLM5.Tests

@@ -116,7 +116,7 @@ Public Class DeliveryTests
                         dlg.rbFileFormatText.Checked = True
                         Click(dlg, "butSaveFile_Click")
                     End Sub,
-                    Sub(f) ClickButton(f, "No"))
+                    Sub(f) ClickButton(f, "Yes"))
                 Dim strFile As String = Path.Combine(strFolder, "Corner Market - " & Date.Now.ToString("d MMM yyyy") & ".txt")
                 Assert.StartsWith("Your shopping list has been saved to:", dialogs.Seen(1))
                 Assert.Contains("    apples [3]", File.ReadAllText(strFile))

@@ -135,7 +135,7 @@ Public Class StoreTests
             Sub()
                 NewUserData()
                 Dim frm As MainForm = StartMainForm()
-                Dim exported As New DialogAnswers(Sub(f) ClickButton(f, "No"))
+                Dim exported As New DialogAnswers(Sub(f) ClickButton(f, "Yes"))
                 Using exported
                     Click(frm, "ExportStoreDataMenuItem_Click")
                 End Using
