@@ -385,6 +385,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub lblJump_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblJumpB.MouseEnter, lblJumpA.MouseEnter, lblJumpC.MouseEnter, lblJumpD.MouseEnter, lblJumpE.MouseEnter, lblJumpZ.MouseEnter, lblJumpF.MouseEnter, lblJumpY.MouseEnter, lblJumpG.MouseEnter, lblJumpX.MouseEnter, lblJumpH.MouseEnter, lblJumpW.MouseEnter, lblJumpI.MouseEnter, lblJumpV.MouseEnter, lblJumpJ.MouseEnter, lblJumpU.MouseEnter, lblJumpK.MouseEnter, lblJumpT.MouseEnter, lblJumpL.MouseEnter, lblJumpS.MouseEnter, lblJumpM.MouseEnter, lblJumpR.MouseEnter, lblJumpN.MouseEnter, lblJumpQ.MouseEnter, lblJumpO.MouseEnter, lblJumpP.MouseEnter
+        ' Mono recreates the label's window when its border changes, raising MouseLeave and
+        ' MouseEnter with the pointer still on it: the letter already enlarged is left as it is.
+        If sender Is CurrentJumpLetter Then Exit Sub
         ' The previous letter is restored before this one grows, so at most one label is enlarged
         ' at a time.
         ResetJumpLetter(CurrentJumpLetter)
@@ -404,6 +407,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub lblJump_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblJumpB.MouseLeave, lblJumpA.MouseLeave, lblJumpC.MouseLeave, lblJumpD.MouseLeave, lblJumpE.MouseLeave, lblJumpZ.MouseLeave, lblJumpF.MouseLeave, lblJumpY.MouseLeave, lblJumpG.MouseLeave, lblJumpX.MouseLeave, lblJumpH.MouseLeave, lblJumpW.MouseLeave, lblJumpI.MouseLeave, lblJumpV.MouseLeave, lblJumpJ.MouseLeave, lblJumpU.MouseLeave, lblJumpK.MouseLeave, lblJumpT.MouseLeave, lblJumpL.MouseLeave, lblJumpS.MouseLeave, lblJumpM.MouseLeave, lblJumpR.MouseLeave, lblJumpN.MouseLeave, lblJumpQ.MouseLeave, lblJumpO.MouseLeave, lblJumpP.MouseLeave
+        If sender.ClientRectangle.Contains(sender.PointToClient(Cursor.Position)) Then Exit Sub
         ResetJumpLetter(CurrentJumpLetter)
     End Sub
 

@@ -131,6 +131,28 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub HoveringAJumpLetterEnlargesItUntilThePointerLeaves()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                Cursor.Position = frm.lblJumpB.PointToScreen(New Point(3, 3))
+                CallPrivate(frm, "lblJump_MouseEnter", frm.lblJumpB, EventArgs.Empty)
+                Dim hwnd As IntPtr = frm.lblJumpB.Handle
+                ' Mono raises Leave and Enter again while the pointer stays on the letter; changing
+                ' the border each time made a new window, and so Leave and Enter again, for ever.
+                CallPrivate(frm, "lblJump_MouseLeave", frm.lblJumpB, EventArgs.Empty)
+                CallPrivate(frm, "lblJump_MouseEnter", frm.lblJumpB, EventArgs.Empty)
+                Assert.Equal(hwnd, frm.lblJumpB.Handle)
+                Assert.Equal(BorderStyle.FixedSingle, frm.lblJumpB.BorderStyle)
+                Cursor.Position = Point.Empty
+                CallPrivate(frm, "lblJump_MouseLeave", frm.lblJumpB, EventArgs.Empty)
+                Assert.Equal(BorderStyle.None, frm.lblJumpB.BorderStyle)
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveInsertAndDeleteASavedList()
         OnUiThread(
             Sub()
