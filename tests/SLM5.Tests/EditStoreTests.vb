@@ -177,13 +177,7 @@ Public Class EditStoreTests
                 Assert.Equal("Items Added", strTitle)
                 Assert.Equal(183, ItemAisleMappings.Select("StoreID=2 AND AisleID=" & GetStoreUnknownAisleID()).Length)
                 Assert.Equal(183, frm.lstMasterList.Items.Count)
-                Using New DialogAnswers(Sub(f)
-                                            DirectCast(f, DeleteStoreForm).lstvStores.Items(0).Selected = True
-                                            DirectCast(f, DeleteStoreForm).butDelete.PerformClick()
-                                        End Sub,
-                                        Sub(f) ClickButton(f, "Yes"))
-                    Click(frm, "DeleteAStoreMenuItem_Click")
-                End Using
+                StoreTests.DeleteFirstListedStore(frm)
                 EditStore(frm, Sub(dlg)
                                    booButtonShown = dlg.butAddExistingItems.Visible
                                    dlg.butCancel.PerformClick()

@@ -21,6 +21,20 @@ Public Class StoreTests
         End Using
     End Sub
 
+    ' Deletes the first store the Delete a Store dialog lists (never the current one), answering Yes.
+    Friend Shared Function DeleteFirstListedStore(ByVal frm As MainForm) As DialogAnswers
+        Dim deleting As New DialogAnswers(
+            Sub(f)
+                DirectCast(f, DeleteStoreForm).lstvStores.Items(0).Selected = True
+                DirectCast(f, DeleteStoreForm).butDelete.PerformClick()
+            End Sub,
+            Sub(f) ClickButton(f, "Yes"))
+        Using deleting
+            Click(frm, "DeleteAStoreMenuItem_Click")
+        End Using
+        Return deleting
+    End Function
+
     Private Shared Function AislesOf(ByVal intStoreID As Integer) As List(Of String)
         Return DefinedAisles.Select("StoreID=" & intStoreID, "Sequence").Select(Function(r) CStr(r("AisleName"))).ToList()
     End Function
@@ -109,15 +123,7 @@ Public Class StoreTests
                 End Using
                 Assert.StartsWith("You are currently using the only defined store - there are no other stores to delete.", only.Seen(0))
                 CreateStore(frm, "Second Shop", "Shelbyville", Function(d) d.rbIncludeAisles)
-                Dim deleting As New DialogAnswers(
-                    Sub(f)
-                        DirectCast(f, DeleteStoreForm).lstvStores.Items(0).Selected = True
-                        DirectCast(f, DeleteStoreForm).butDelete.PerformClick()
-                    End Sub,
-                    Sub(f) ClickButton(f, "Yes"))
-                Using deleting
-                    Click(frm, "DeleteAStoreMenuItem_Click")
-                End Using
+                Dim deleting As DialogAnswers = DeleteFirstListedStore(frm)
                 Assert.StartsWith("You are about to delete ""Corner Market (Springfield)""", deleting.Seen(1))
                 Dim strSaved As String = File.ReadAllText(gstrAppDataFilePath)
                 Assert.DoesNotContain("Corner Market", strSaved)
