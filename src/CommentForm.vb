@@ -9,6 +9,7 @@ Public Class CommentForm
     Private Sub CommentForm_HelpButtonClicked(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
 
         ShowWebHelp(Me, "MainWindow_Comments")
+        e.Cancel = True
 
     End Sub
 

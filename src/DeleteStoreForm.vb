@@ -4,6 +4,7 @@ Public Class DeleteStoreForm
     Private Sub DeleteStoreForm_HelpButtonClicked(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
 
         ShowWebHelp(Me, "Stores_DeleteStore")
+        e.Cancel = True
 
     End Sub
 

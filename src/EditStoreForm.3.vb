@@ -176,6 +176,7 @@ Partial Public Class EditStoreForm
             Case TAB_STOREINFO
                 ShowWebHelp(Me, "EditStore_Info")
         End Select
+        e.Cancel = True
     End Sub
 
 End Class

@@ -99,7 +99,8 @@ Partial Public Class EditStoreForm
       ThisStoreRow(0)("PrintNote") = strEditCurrentStorePrintNote
       gstrCurrentStorePrintNote = strEditCurrentStorePrintNote
 
-      ThisStoreRow(0)("LastModified") = Now
+      gdateCurrentStoreLastModifiedDate = Now
+      ThisStoreRow(0)("LastModified") = gdateCurrentStoreLastModifiedDate
 
 
       ' Then save.

@@ -191,16 +191,12 @@ Partial Public Class EditStoreForm
                         End If
                         booFirstTimeCategoriesTab = False
                     Else
+                        ' As on the Aisles tab, the first category is selected only if nothing is.
+                        If .SelectedItems.Count = 0 AndAlso .Items.Count > 0 Then .Items(0).Selected = True
                         If CategoriesTabFieldWithFocus IsNot Nothing Then
-                            If .Items.Count > 0 Then
-                                .Items(0).Selected = True
-                            End If
                             CategoriesTabFieldWithFocus.Focus()
                         Else
-                            If .SelectedItems.Count = 1 Then
-                                .Focus()
-                                .Items(0).Selected = True
-                            End If
+                            .Focus()
                         End If
                     End If
 

@@ -346,17 +346,20 @@ Partial Public Class EditStoreForm
             If .SelectedItems.Count = 1 Then
                 intIndex = .SelectedItems(0).Index
                 strImageFilename = .Items(intIndex).SubItems(1).Text
-                ' A freshly displayed category has no pending image change.
+                ' A freshly displayed category has no pending image change, and keeps its own image
+                ' name even when the file cannot be shown.
                 booImageChanged = False
+                strSelectedCategoryImageFilespec = strImageFilename
                 txtCategoryName.Text = .Items(intIndex).SubItems(0).Text
                 ' Button text treats & as a mnemonic marker, so the name is shown with it doubled.
                 butCategoryAppearance.Text = DoubleAmpersands(txtCategoryName.Text)
+                ' The image shown before is released, so that its file is no longer held open.
+                If butCategoryAppearance.Image IsNot Nothing Then butCategoryAppearance.Image.Dispose()
                 If strImageFilename <> "" Then
                     ' A missing or unreadable image file shows no image and disables Remove Image
                     ' instead of raising an error.
                     Try
                         butCategoryAppearance.Image = Image.FromFile(System.IO.Path.Combine(gstrCategoryImagesFolder, strImageFilename))
-                        strSelectedCategoryImageFilespec = strImageFilename
                         butCategoryRemoveImage.Enabled = True
                     Catch
                         butCategoryAppearance.Image = Nothing

@@ -272,6 +272,7 @@ Partial Public Class EditStoreForm
                 End If
             End If
         Loop
+        SelectImage.Dispose()
 
     End Sub
 
@@ -367,8 +368,8 @@ Partial Public Class EditStoreForm
         StoreInfoTabFieldWithFocus = sender
     End Sub
 
-    Private Sub TextBoxes_LostFocus(sender As TextBox, e As EventArgs) Handles txtStoreName.GotFocus, txtStoreCity.GotFocus, _
-    txtStoreState.GotFocus, txtStoreZip.GotFocus
+    Private Sub TextBoxes_LostFocus(sender As TextBox, e As EventArgs) Handles txtStoreName.LostFocus, txtStoreCity.LostFocus, _
+    txtStoreState.LostFocus, txtStoreZip.LostFocus
 
         sender.Text = Trim(sender.Text)
         ' Name and city must not be empty. An empty one is highlighted, and typing into it clears

@@ -270,7 +270,7 @@ Partial Public Class EditStoreForm
     ''' </summary>
     Const DIALOG_CONFIRM_UPDATE_ITEM_NEW_NAME_EXISTS_IN_ANOTHER_STORE As String = "You are renaming this item from '{0}' to '{1}'. '{1}' already exists in at least one other store, but in category '{2}', which is different from the category you selected here, '{3}'. If you proceed, the category for '{1}' will be changed to '{3}' across all stores." & vbNewLine & vbNewLine & _
                                                             "Do you want to proceed anyway?" & vbNewLine & vbNewLine & _
-                                                            "(Tip: To use item '{1}' in this store under category '{2}' without changing the item's category in other stores, select No now and then give this item a slightly different name before updating it.)"
+                                                            "(Tip: To use item '{1}' in this store under category '{3}' without changing the item's category in other stores, select No now and then give this item a slightly different name before updating it.)"
     ''' <summary>
     ''' Takes four arguments: {0} item, {1} old category, {2} new category, {3} number of stores.
     ''' For example "Milk", "Dairy", "Drinks", 3 gives "...will be changed to 'Drinks' across all 3

@@ -13,6 +13,7 @@ Public Class ExtraItemsForm
     Private Sub ExtraItemsForm_HelpButtonClicked(sender As Object, e As CancelEventArgs) Handles Me.HelpButtonClicked
 
         ShowWebHelp(Me, "AddExtraItems")
+        e.Cancel = True
 
     End Sub
 

@@ -50,7 +50,7 @@ Public Class ListViewComparer
             ' Cells are compared as numbers only when both parse. A numeric cell against a text
             ' cell falls through to the date or text comparison.
             If IsNumeric(string_x) And IsNumeric(string_y) Then
-                result = Val(string_x).CompareTo(Val(string_y))
+                result = CDbl(string_x).CompareTo(CDbl(string_y))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 result = DateTime.Parse(string_x).CompareTo(
                     DateTime.Parse(string_y))
@@ -61,7 +61,7 @@ Public Class ListViewComparer
             ' Descending swaps the operands instead of negating the result, so each branch mirrors
             ' the ascending one.
             If IsNumeric(string_x) And IsNumeric(string_y) Then
-                result = Val(string_y).CompareTo(Val(string_x))
+                result = CDbl(string_y).CompareTo(CDbl(string_x))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 result = DateTime.Parse(string_y).CompareTo(
                     DateTime.Parse(string_x))

@@ -147,8 +147,6 @@ Partial Public Class MainForm
                         SavedListItems.Rows.Add(ThisSavedListItems)
                     Next
 
-                    booShoppingListChanged = False
-
                     SetMouseCursor(Me, 0)
 
                     ' The backup runs before the disk save. If it aborts, the new list and item
@@ -156,10 +154,12 @@ Partial Public Class MainForm
                     If AbortAfterUnsuccessfulDataFileBackup(Me) Then
                         ' restore old versions from copies
                         SavedLists.Clear()
-                        SavedLists = ThisSavedListsTable.Copy
+                        SavedLists.Merge(ThisSavedListsTable)
                         SavedListItems.Clear()
-                        SavedListItems = ThisSavedListItemsTable.Copy
+                        SavedListItems.Merge(ThisSavedListItemsTable)
                     Else
+                        ' The list counts as saved only once the backup went ahead.
+                        booShoppingListChanged = False
 
                         SetMouseCursor(Me, 1) ' hourglass
 
@@ -178,9 +178,9 @@ Partial Public Class MainForm
                     ShowUnexpectedError(ERROR_UNABLE_TO_SAVE_LIST, exp)
                     ' restore old versions from copies
                     SavedLists.Clear()
-                    SavedLists = ThisSavedListsTable.Copy
+                    SavedLists.Merge(ThisSavedListsTable)
                     SavedListItems.Clear()
-                    SavedListItems = ThisSavedListItemsTable.Copy
+                    SavedListItems.Merge(ThisSavedListItemsTable)
                 End Try
 
             End If
@@ -290,9 +290,9 @@ Partial Public Class MainForm
                     If AbortAfterUnsuccessfulDataFileBackup(Me) Then
                         ' restore old versions from copies
                         SavedLists.Clear()
-                        SavedLists = ThisSavedListsTable.Copy
+                        SavedLists.Merge(ThisSavedListsTable)
                         SavedListItems.Clear()
-                        SavedListItems = ThisSavedListItemsTable.Copy
+                        SavedListItems.Merge(ThisSavedListItemsTable)
                     Else
 
                         SetMouseCursor(Me, 1) ' hourglass
@@ -316,9 +316,9 @@ Partial Public Class MainForm
                     ' restore old versions from copies
 
                     SavedLists.Clear()
-                    SavedLists = ThisSavedListsTable.Copy
+                    SavedLists.Merge(ThisSavedListsTable)
                     SavedListItems.Clear()
-                    SavedListItems = ThisSavedListItemsTable.Copy
+                    SavedListItems.Merge(ThisSavedListItemsTable)
 
                 End Try
 

@@ -404,7 +404,7 @@ Partial Public Class MainForm
 
             ' number of cat buttons that will fit on screen in resized category panel at mod 60
             ' size which is necessary to work with
-            Dim intNumButsThatWillFit As Integer = CInt((panelCategories.Height - 65) / 60)
+            Dim intNumButsThatWillFit As Integer = (panelCategories.Height - 65) \ 60
 
             ' set cat buttons 06 and above visible properties according to screen size
             If intNumButsThatWillFit >= 6 And HighestShownCategory >= 6 Then
@@ -524,7 +524,8 @@ Partial Public Class MainForm
             panelQuickAmount.Left = 7
         End If
 
-        ' adjust text based on form size
+        ' adjust text based on form size; the font replaced is released after
+        Dim fontOld As Font = lblQuickComment.Font
         If Me.Width > 1030 Then
             lblQuickComment.Width = 60
             comboUnit.Width = 120
@@ -545,6 +546,7 @@ Partial Public Class MainForm
             ' width of 890 gives 110, and 850 gives 70.
             comboUnit.Width = Me.Width - 780
         End If
+        fontOld.Dispose()
         ' The unit box, the clear picture and the panel width form a chain, each placed from the
         ' one before. The widths set above must therefore come first.
         comboUnit.Left = lblQuickComment.Left + lblQuickComment.Width + 7

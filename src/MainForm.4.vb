@@ -62,7 +62,7 @@ Partial Public Class MainForm
                         DefinedCategory.Field(Of Integer)("CategoryID") _
                     Let subqueryItemCount = (From ItemAisleMapping In ItemAisleMappings
                                             Join MasterListItem In MasterListItems On ItemAisleMapping.Field(Of Integer)("ItemID") Equals MasterListItem.Field(Of Integer)("ItemID")
-                                            Where MasterListItem.Field(Of Integer)("CategoryID") = DefinedCategory.Field(Of Integer)("CategoryID")).Count _
+                                            Where MasterListItem.Field(Of Integer)("CategoryID") = DefinedCategory.Field(Of Integer)("CategoryID") And ItemAisleMapping.Field(Of Integer)("StoreID") = gintCurrentStoreID).Count _
                     Where CategoryStoreMapping.Field(Of Integer)("StoreID") = gintCurrentStoreID And (DefinedCategory.Field(Of Integer)("CategoryID") <> 0) And (subqueryItemCount > 0) _
                     Order By DefinedCategory("Sequence") _
                     Select New With {Key .ThisCategoryID = DefinedCategory.Field(Of Integer)("CategoryID"),
@@ -74,14 +74,14 @@ Partial Public Class MainForm
             If query.Count > 0 Then
                 Dim strStartingCategories As String = ""
                 For Each CategoryStoreMapping In query
-                    ' Only fifteen buttons are ever filled. Later categories in sequence order get
-                    ' no button, and butCategory16 stays hidden.
-                    If i < 16 Then
+                    ' Only the sixteen buttons are ever filled. Later categories in sequence order
+                    ' get no button.
+                    If i <= 16 Then
                         Dim strButtonName = "butCategory" & i.ToString("D2")
-                        ' A category is skipped when its name already occurs in the string of
-                        ' names placed so far, so a category repeated by the join gets only one
-                        ' button.
-                        If InStr(strStartingCategories, CategoryStoreMapping.ThisCategoryName) = 0 Then
+                        ' A category is skipped when its whole name already occurs in the tab-separated
+                        ' string of names placed so far, so a category repeated by the join gets only
+                        ' one button.
+                        If InStr(strStartingCategories & vbTab, vbTab & CategoryStoreMapping.ThisCategoryName & vbTab) = 0 Then
                             Dim arrFormControls() As Control
                             arrFormControls = Me.Controls.Find(strButtonName, True)
                             If arrFormControls.Length > 0 Then
@@ -92,6 +92,8 @@ Partial Public Class MainForm
                                     ThisCategoryButton.Text = DoubleAmpersands(CategoryStoreMapping.ThisCategoryName)
                                     ThisCategoryButton.TextImageRelation = TextImageRelation.Overlay
                                     Dim strImagePath As String = Path.Combine(gstrCategoryImagesFolder, CategoryStoreMapping.ThisImagePath)
+                                    ' The image of an earlier build is released before it is replaced.
+                                    If ThisCategoryButton.Image IsNot Nothing Then ThisCategoryButton.Image.Dispose()
                                     If File.Exists(strImagePath) Then
                                         Try
                                             ' Image.FromFile keeps the file open while the image
@@ -116,7 +118,7 @@ Partial Public Class MainForm
                                     ' i advances only when a button was actually filled, so button
                                     ' numbers stay contiguous from 01.
                                     i += 1
-                                    strStartingCategories &= " " & CategoryStoreMapping.ThisCategoryName
+                                    strStartingCategories &= vbTab & CategoryStoreMapping.ThisCategoryName
                                 End If
                             End If
                         End If

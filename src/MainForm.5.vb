@@ -314,6 +314,7 @@ Partial Public Class MainForm
                                                 Join DefinedAisles In DefinedAisles _
                                                     On ItemAisleMapping.Field(Of Integer)("AisleID") Equals DefinedAisles.Field(Of Integer)("AisleID") _
                                                 Where MasterListItem.Field(Of String)("ItemName") = ThisItem _
+                                                    And ItemAisleMapping.Field(Of Integer)("StoreID") = gintCurrentStoreID _
                                                 Select ThisAisleName = DefinedAisles.Field(Of String)("AisleName"), _
                                                        ThisAisleSeq = DefinedAisles.Field(Of Integer)("Sequence")
 
@@ -368,10 +369,11 @@ Partial Public Class MainForm
                         'Check that a backup of the current data file is successful before proceeding any further.
                         If AbortAfterUnsuccessfulDataFileBackup(Me) Then
                             'A problem occurred trying to backup the data file, revert to last known state of data from within the program only (cannot be sure of the disk).
+                            ' The rows go back into the data set's own tables, which a later save writes.
                             MasterListItems.Clear()
-                            MasterListItems = dtMLItemsTemp.Copy
+                            MasterListItems.Merge(dtMLItemsTemp)
                             ItemAisleMappings.Clear()
-                            ItemAisleMappings = dtItemAisleMapTemp.Copy
+                            ItemAisleMappings.Merge(dtItemAisleMapTemp)
                         Else
                             ' A failed save is only reported. The added rows stay in memory.
                             If Not SaveDataFileSuccessful(dSet, exSave) Then
@@ -382,12 +384,12 @@ Partial Public Class MainForm
 
                         ' The display is refreshed so that newly added master items appear.
                         PopulateWindowDisplay()
-                        SetMouseCursor(Me, enumMouseCursor.Arrow)
                     End If
                 End If
             Catch ex As Exception
                 ShowUnexpectedError(DIALOG_CANT_ADD_EXTRA_ITEMS, ex)
             End Try
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
         End If
 
     End Sub

@@ -235,10 +235,13 @@ Partial Public Class MainForm
                 Dim i As Integer
                 Dim intIndex As Integer
                 ' The selected indices are copied first because SelectedIndices changes as items
-                ' are removed and re-added below.
+                ' are removed and re-added below. The items are kept too: the list is sorted, so an
+                ' edited item can move past another selected one and shift its index.
                 Dim intSelectedIndex(intSelectedCount - 1) As Integer
+                Dim objSelectedItems(intSelectedCount - 1) As Object
                 For i = 0 To intSelectedCount - 1
                     intSelectedIndex(i) = lstShoppingList.SelectedIndices(i)
+                    objSelectedItems(i) = lstShoppingList.SelectedItems(i)
                 Next
                 If intSelectedCount = 1 Then
                     strComment = lstShoppingList.Items.Item(intSelectedIndex(0)).ItemComment
@@ -292,7 +295,7 @@ Partial Public Class MainForm
                                 End If
                             End If
                             Dim objItem As New ShoppingListItem(lstShoppingList.Items.Item(intIndex).ItemName, lstShoppingList.Items.Item(intIndex).ItemID, strNewComment)
-                            ' Removing and re-adding moves the edited item to the end of the list;
+                            ' Removing and re-adding puts the edited item in its sorted place;
                             ' SetSelected then reselects it at its new position.
                             lstShoppingList.Items.RemoveAt(intIndex)
                             lstShoppingList.Items.Add(objItem)
@@ -313,7 +316,7 @@ Partial Public Class MainForm
                                 End If
                             End If
                             For i = 0 To intSelectedCount - 1
-                                intIndex = intSelectedIndex(i)
+                                intIndex = lstShoppingList.Items.IndexOf(objSelectedItems(i))
                                 If Not booWarningShown And objResult = Windows.Forms.DialogResult.Yes Then
                                     strComment = lstShoppingList.Items.Item(intIndex).ItemComment
                                     If strComment = "" Then

@@ -538,15 +538,15 @@ Partial Public Class MainForm
 
                     ' The store row is added last, after all the rows that point to its StoreID.
                     StoreInfo.Rows.Add(drNewRow)
-                    gintNumberOfStores = StoreInfo.Select().Length
 
                     ' Avoid code later on by checking for abort state of data file here:
                     If AbortAfterUnsuccessfulDataFileBackup(Me) Then
-                        ' This block will terminate soon, as dSet is about to be set to nothing before exit.
-                        '  May as well reset all current data changes if file backup fails:
+                        ' Reset all current data changes if file backup fails, into the tables the
+                        ' program works on, and stay with the current store:
                         dSet.Clear()
-                        dSet = dSetHold.Copy
-                        dSet = Nothing
+                        dSet.Merge(dSetHold)
+                        intStoreID = gintCurrentStoreID
+                        booUseDefaultItems = False
                     Else
                         ' If the save fails, the error is shown, but the changes made in memory
                         ' are kept.
@@ -560,14 +560,17 @@ Partial Public Class MainForm
                 Catch ExceptionDetail As Exception
                     'clear all changes for store if exception occurs and update failed, then copy back holding dataset
                     dSet.Clear()
-                    dSet = dSetHold.Copy
-                    dSet = Nothing
+                    dSet.Merge(dSetHold)
+                    intStoreID = gintCurrentStoreID
+                    booUseDefaultItems = False
 
                     SetMouseCursor(Me, 0)
                     ShowUnexpectedError(CREATE_NEW_STORE_FAILED, ExceptionDetail)
                 End Try
+                gintNumberOfStores = StoreInfo.Select().Length
 
-                ' Set the current store to this one.
+                ' Set the current store to this one. After a failure above, it is the store that
+                ' was current before.
                 ' Set intStoreID in StoreInfo and set settings.
                 gintCurrentStoreID = intStoreID
                 ' The new store is saved as LastUsedStore so that it is selected again the next

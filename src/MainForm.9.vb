@@ -215,11 +215,11 @@ Partial Public Class MainForm
                 Next
             End If
 
-            ' If the backup step aborts, the snapshot replaces dSet and nothing is saved. A failed
-            ' save only reports the error, and the deletions stay in memory.
+            ' If the backup step aborts, the snapshot's rows go back into dSet and nothing is saved.
+            ' A failed save only reports the error, and the deletions stay in memory.
             If AbortAfterUnsuccessfulDataFileBackup(Me) = True Then
                 dSet.Clear()
-                dSet = dsetCopy.Copy
+                dSet.Merge(dsetCopy)
                 dsetCopy = Nothing
             Else
                 Dim OurError As Exception = Nothing
@@ -233,7 +233,7 @@ Partial Public Class MainForm
 
         Catch ex As Exception
             dSet.Clear()
-            dSet = dsetCopy.Copy
+            dSet.Merge(dsetCopy)
             dsetCopy = Nothing
             SetMouseCursor(Me, 0)
             ShowUnexpectedError(DELETE_STORE_FAILED, ex)
@@ -309,23 +309,26 @@ Partial Public Class MainForm
 
                 ' With append set to False, an existing file for the same store name is
                 ' overwritten.
-                With My.Computer.FileSystem.OpenTextFileWriter(strExportFilename, False)
-                    .WriteLine("ItemName,AisleName,CategoryName")
-                    For Each drThisItem In ExportData
-                        ' Rows.Find looks up by primary key. If an aisle or category ID is not
-                        ' found, reading Item throws, and the Catch below reports the export
-                        ' error.
-                        strThisAisleName = CStr(DefinedAisles.Rows.Find(drThisItem.ThisAisleID).Item("AisleName"))
-                        strThisCategoryName = CStr(DefinedCategories.Rows.Find(drThisItem.ThisCategoryID).Item("CategoryName"))
+                ' Using closes the file also when a lookup below throws.
+                Using writerExport As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(strExportFilename, False)
+                    With writerExport
+                        .WriteLine("ItemName,AisleName,CategoryName")
+                        For Each drThisItem In ExportData
+                            ' Rows.Find looks up by primary key. If an aisle or category ID is not
+                            ' found, reading Item throws, and the Catch below reports the export
+                            ' error.
+                            strThisAisleName = CStr(DefinedAisles.Rows.Find(drThisItem.ThisAisleID).Item("AisleName"))
+                            strThisCategoryName = CStr(DefinedCategories.Rows.Find(drThisItem.ThisCategoryID).Item("CategoryName"))
 
-                        .WriteLine(EncloseInQuotesIfContainsComma(drThisItem.ThisItemName) & _
-                                   "," & _
-                                   EncloseInQuotesIfContainsComma(strThisAisleName) & _
-                                   "," & _
-                                   EncloseInQuotesIfContainsComma(strThisCategoryName))
-                    Next
-                    .Close()
-                End With
+                            .WriteLine(EncloseInQuotesIfContainsComma(drThisItem.ThisItemName) & _
+                                       "," & _
+                                       EncloseInQuotesIfContainsComma(strThisAisleName) & _
+                                       "," & _
+                                       EncloseInQuotesIfContainsComma(strThisCategoryName))
+                        Next
+                        .Close()
+                    End With
+                End Using
                 SetMouseCursor(Me, 0)
 
                 If UserAnsweredQuestionYes(String.Format(STORE_EXPORTED1, gstrCurrentStoreName, strExportFilename) & vbCrLf & vbCrLf & _
@@ -446,17 +449,19 @@ Partial Public Class MainForm
                 Else
                     If booSelecting = True Then
                         InsertListOrRecipeItemsToShoppingList(thisDeleteOrSelectForm.intSelectedListID)
+                        ' The data file is saved after an insert; a delete backs up and saves it
+                        ' itself.
+                        SetMouseCursor(Me, 1)
+
+                        Dim OurError As Exception = Nothing
+                        If SaveDataFileSuccessful(dSet, OurError) = False Then
+                            SetMouseCursor(Me, 0)
+                            ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", OurError)
+                        Else
+                            SetMouseCursor(Me, 0)
+                        End If
                     Else
                         DeleteListOrRecipe(thisDeleteOrSelectForm.intSelectedListID, intListType)
-                    End If
-                    ' The data file is saved after either an insert or a delete.
-                    SetMouseCursor(Me, 1)
-
-                    Dim OurError As Exception = Nothing
-                    If SaveDataFileSuccessful(dSet, OurError) = False Then
-                        SetMouseCursor(Me, 0)
-                        ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", OurError)
-                    Else
                         SetMouseCursor(Me, 0)
                     End If
                 End If
@@ -516,8 +521,6 @@ Partial Public Class MainForm
                     booShoppingListChanged = True
                 Next
 
-                booSkipSelectedItemUpdateCode = False
-                .EndUpdate()
                 EnableOrDisableShoppingListFunctions()
 
                 booShoppingListChanged = booGoBackToPreviousShoppingListChangedSetting
@@ -526,6 +529,9 @@ Partial Public Class MainForm
                 'update the date and time the list was last used
                 SavedLists.Select("ListID=" & intListID)(0)!LastUsed = Now
             End If
+            ' Also for a list with no items left, so that the list redraws and selects again.
+            booSkipSelectedItemUpdateCode = False
+            .EndUpdate()
         End With
     End Sub
 
@@ -579,18 +585,18 @@ Partial Public Class MainForm
 
                 If AbortAfterUnsuccessfulDataFileBackup(Me) = True Then
                     SavedLists.Clear()
-                    SavedLists = dtabCopySavedListsBeforeUserAction.Copy
+                    SavedLists.Merge(dtabCopySavedListsBeforeUserAction)
                     SavedListItems.Clear()
-                    SavedListItems = dtabCopySavedListsItemsBeforeUserAction.Copy
+                    SavedListItems.Merge(dtabCopySavedListsItemsBeforeUserAction)
                     Exit Sub
                 Else
                     Dim OurError As Exception = Nothing
                     If SaveDataFileSuccessful(dSet, OurError) = False Then
                         ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", OurError)
                         SavedLists.Clear()
-                        SavedLists = dtabCopySavedListsBeforeUserAction.Copy
+                        SavedLists.Merge(dtabCopySavedListsBeforeUserAction)
                         SavedListItems.Clear()
-                        SavedListItems = dtabCopySavedListsItemsBeforeUserAction.Copy
+                        SavedListItems.Merge(dtabCopySavedListsItemsBeforeUserAction)
                         Exit Sub
                     End If
                 End If
@@ -602,9 +608,9 @@ Partial Public Class MainForm
                     ShowUnexpectedError(ERROR_UNABLE_TO_DELETE_RECIPE, ex)
                 End If
                 SavedLists.Clear()
-                SavedLists = dtabCopySavedListsBeforeUserAction.Copy
+                SavedLists.Merge(dtabCopySavedListsBeforeUserAction)
                 SavedListItems.Clear()
-                SavedListItems = dtabCopySavedListsItemsBeforeUserAction.Copy
+                SavedListItems.Merge(dtabCopySavedListsItemsBeforeUserAction)
             End Try
         End If
     End Sub

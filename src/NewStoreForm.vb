@@ -43,8 +43,8 @@ Public Class NewStoreForm
 
         'Trim spaces from the text values
         Me.strNewStoreName = Trim(txtStoreName.Text)
-        ' The strNew fields are set only here, so the values checked on OK are those captured when
-        ' a box last lost focus.
+        ' The strNew fields are set only here; OK runs this too, for the box that still has the
+        ' focus when Enter is pressed.
         Me.txtStoreName.Text = strNewStoreName
         Me.strNewStoreCity = Trim(txtStoreCity.Text)
         Me.txtStoreCity.Text = strNewStoreCity
@@ -64,6 +64,7 @@ Public Class NewStoreForm
     ''' </summary>
     Private Sub NewStoreForm_FormClosing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.FormClosing
         If Me.booOKClicked Or Me.DialogResult = DialogResult.OK Then
+            TextBoxes_LostFocus(txtStoreName, e)
             If strNewStoreName = "" Or strNewStoreCity = "" Then 'Verify required information is entered
                 'If user clicks OK but isn't done entering information, keep form open and highlight blank fields
                 ShowAlert(DIALOG_INFO_FIELDS_MISSING, DIALOG_INFO_FIELDS_TITLE)
@@ -106,5 +107,7 @@ Public Class NewStoreForm
     Private Sub NewStoreForm_HelpButtonClicked(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles MyBase.HelpButtonClicked
         'Display help topic
         ShowWebHelp(Me, "Stores_CreateNewStore")
+        ' Handled here, so the form leaves its question-mark help mode.
+        e.Cancel = True
     End Sub
 End Class

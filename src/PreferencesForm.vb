@@ -254,6 +254,7 @@ Public Class PreferencesForm
     ' ------------------------------------------------------------------------------------
     Private Sub PreferencesForm_HelpButtonClicked(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
         ShowWebHelp(Me, "Preferences")
+        e.Cancel = True
     End Sub
 
     Private Sub chkShowHoverHelp_CheckedChanged(sender As Object, e As System.EventArgs) Handles chkShowHoverHelp.CheckedChanged

@@ -368,6 +368,7 @@ Partial Class PrintForm
         Me.txtGmailPassword.Name = "txtGmailPassword"
         Me.txtGmailPassword.Size = New System.Drawing.Size(155, 22)
         Me.txtGmailPassword.TabIndex = 8
+        Me.txtGmailPassword.UseSystemPasswordChar = True
         '
         'txtGmailAddress
         '

@@ -485,6 +485,7 @@ Public Class PrintForm
         End With
 
         ThisPD.PrintController = OriginalPrintController
+        PrintPreviewDialog1.Dispose()
         'Reset properties
         PrintJobHouseCleaning()
     End Sub
@@ -572,7 +573,7 @@ Public Class PrintForm
             End Select
             My.Settings.Last_Print_Margins = CStr(comboMargins.SelectedItem)
             If comboOrientation.SelectedItem = CONST_ORIENTATION_PORTRAIT Then
-                ThisPD.DefaultPageSettings.Margins = New Printing.Margins(tm, tm, lrm, lrm) 'Left, right, top, bottom
+                ThisPD.DefaultPageSettings.Margins = New Printing.Margins(lrm, lrm, tm, tm) 'Left, right, top, bottom
             Else
                 ThisPD.DefaultPageSettings.Margins = New Printing.Margins(lrm, lrm, tm, tm) 'Left, right, top, bottom
             End If
@@ -647,7 +648,10 @@ repeat:                                         'Embedded repeat [since font siz
                 'Set title font size 20% larger than base font size
                 TitleSize = CSng(FontSize * 1.2)
 
-                'Set fonts
+                'Set fonts, releasing those of the last job or try
+                For Each fontOld As Font In {Me.ListFont, Me.HeadingFont, Me.TitleFont, Me.BoldFont}
+                    If fontOld IsNot Nothing Then fontOld.Dispose()
+                Next
                 Me.ListFont = New Font(FontName, FontSize, FontStyle.Regular)
                 ' Fonts are kept in fields because later pages skip this block and draw with them,
                 ' including a size lowered by the retry.
@@ -839,10 +843,10 @@ repeat:                                         'Embedded repeat [since font siz
                     If booPrintAisleSeparators Then
                         If CounterCurrentRow > 0 Then
                             If strPrintLine <> strLastAisle Then
-                                ev.Graphics.DrawLine(New Pen(Color.Black, 1), LeftStart, TopStart, LeftStart + SLW, TopStart)   'New aisle starts in this column, so draw aisle separator line
+                                ev.Graphics.DrawLine(Pens.Black, LeftStart, TopStart, LeftStart + SLW, TopStart)   'New aisle starts in this column, so draw aisle separator line
                             End If
                         Else
-                            ev.Graphics.DrawLine(New Pen(Color.Black, 1), LeftStart, TopStart, LeftStart + SLW, TopStart)       'First item in the column, so always draw the aisle separator line
+                            ev.Graphics.DrawLine(Pens.Black, LeftStart, TopStart, LeftStart + SLW, TopStart)       'First item in the column, so always draw the aisle separator line
                         End If
                     End If
 
@@ -1035,18 +1039,19 @@ repeat:                                         'Embedded repeat [since font siz
             strPlainTextList &= ControlChars.NewLine
 
             'Starting HTML for HTML files, emails and the clipboard
+            ' Names and the note are HTML-encoded, so that a character such as & or < shows as typed.
             strHTML = "<html>" & ControlChars.NewLine & "<head>" & ControlChars.NewLine & "<title>"
-            strHTML &= gstrCurrentStoreName & TITLE_SHOPPING_LIST & "-" & ShortDate(Today) & " | " & CStr(intNumItems) & " " & "Items" & "</title>" & vbNewLine
+            strHTML &= Net.WebUtility.HtmlEncode(gstrCurrentStoreName) & TITLE_SHOPPING_LIST & "-" & ShortDate(Today) & " | " & CStr(intNumItems) & " " & "Items" & "</title>" & vbNewLine
             ' The topborder class is put on cells that start a new group when separators are on.
             strHTML &= "<style>.topborder {border-top: thin solid;}</style>" & vbNewLine
             strHTML &= "</head>" & ControlChars.NewLine
             strHTML &= "<body style=""font-family: Arial, Helvetica, sans-serif; font-size: 12pt;"">" & ControlChars.NewLine
 
             'HTML version
-            strHTML &= "<span style=""font-size:150%;font-weight:bold;"">" & gstrCurrentStoreName & " - Shopping List</span><br/>" & ControlChars.NewLine
+            strHTML &= "<span style=""font-size:150%;font-weight:bold;"">" & Net.WebUtility.HtmlEncode(gstrCurrentStoreName) & " - Shopping List</span><br/>" & ControlChars.NewLine
             strHTML &= "<span style=""font-size:120%;"">" & String.Format(FILE_HEADER, CStr(intNumItems), ShortDate(Today)) & "</span><br/><br/>" & ControlChars.NewLine
             If (gstrCurrentStorePrintNote <> "") Then   'Provided a note exists, print it
-                strHTML &= "<span style=""font-size:120%;font-weight:bold;"">Note: " & gstrCurrentStorePrintNote & "</span><br/><br/>" & ControlChars.NewLine
+                strHTML &= "<span style=""font-size:120%;font-weight:bold;"">Note: " & Net.WebUtility.HtmlEncode(gstrCurrentStorePrintNote) & "</span><br/><br/>" & ControlChars.NewLine
             End If
             strHTML &= "<table style=""font-family: Arial, Helvetica, sans-serif; font-size: 12pt;"">" & ControlChars.NewLine
             strHTML &= "<tr><td><strong>Aisle</strong></td><td><strong>Item</strong></td></tr>" & ControlChars.NewLine
@@ -1072,7 +1077,7 @@ repeat:                                         'Embedded repeat [since font siz
 
                 If strItemName = strLastAisle Then      'Print just the next item in the same aisle
                     strPlainTextList &= PublicModule.StringRepeat(" ", 4) & strAisleName & ControlChars.NewLine
-                    strHTML &= "<tr><td>&nbsp;</td>" & strAisleHTMLOpenTD & strAisleName & "</td></tr>" & ControlChars.NewLine
+                    strHTML &= "<tr><td>&nbsp;</td>" & strAisleHTMLOpenTD & Net.WebUtility.HtmlEncode(strAisleName) & "</td></tr>" & ControlChars.NewLine
                 Else
                     ' With separators off, a blank line separates the groups instead.
                     If booPrintAisleSeparators = False Then
@@ -1080,7 +1085,7 @@ repeat:                                         'Embedded repeat [since font siz
                     End If
                     strPlainTextList &= strItemName & ":" & ControlChars.NewLine     'Print name of aisle once
                     strPlainTextList &= PublicModule.StringRepeat(" ", 4) & strAisleName & ControlChars.NewLine
-                    strHTML &= "<tr>" & strAisleHTMLOpenTD & strItemName & PublicModule.StringRepeat("&nbsp;", 2) & "</td>" & strAisleHTMLOpenTD & strAisleName & PublicModule.StringRepeat("&nbsp;", 2) & "</td></tr>" & ControlChars.NewLine
+                    strHTML &= "<tr>" & strAisleHTMLOpenTD & Net.WebUtility.HtmlEncode(strItemName) & PublicModule.StringRepeat("&nbsp;", 2) & "</td>" & strAisleHTMLOpenTD & Net.WebUtility.HtmlEncode(strAisleName) & PublicModule.StringRepeat("&nbsp;", 2) & "</td></tr>" & ControlChars.NewLine
                 End If
                 strLastAisle = strItemName              '(sorted by aisle and item, so this line must be BELOW the other one)
             Next
@@ -1097,7 +1102,10 @@ repeat:                                         'Embedded repeat [since font siz
             strHTML &= "</table>" & ControlChars.NewLine & "</body>" & ControlChars.NewLine & "</html>" & ControlChars.NewLine
 
         Catch ex As Exception
+            SetMouseCursor(Me, 0)
             ShowUnexpectedError(LIST_DELIVERY_SETUP_ERROR, ex)
+            ' Nothing half built is delivered.
+            Exit Sub
         End Try
 
         ' Do the output - to clipboard, to file, or to e-mail depending on user's requested delivery mode method
@@ -1667,6 +1675,7 @@ repeat:                                         'Embedded repeat [since font siz
     ''' </summary>
     Private Sub PrintForm_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
         ShowWebHelp(Me, "DeliverList")
+        e.Cancel = True
     End Sub
 
 End Class

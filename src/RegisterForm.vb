@@ -4,6 +4,7 @@ Public Class RegisterForm
 
     Private Sub RegisterForm_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
         Call ShowWebHelp(Me, "Register")
+        e.Cancel = True
     End Sub
 
     Private Sub RegisterForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load

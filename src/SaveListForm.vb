@@ -60,6 +60,7 @@ Public Class SaveListForm
 
     Private Sub SaveListForm_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
         Call ShowWebHelp(Me, "SavedLists_SaveList")
+        e.Cancel = True
     End Sub
 
 End Class

@@ -67,6 +67,7 @@ Public Class SaveRecipeForm
 
     Private Sub SaveRecipeForm_HelpButtonClicked(sender As Object, e As CancelEventArgs) Handles Me.HelpButtonClicked
         ShowWebHelp(Me, "SavedLists_SaveRecipe")
+        e.Cancel = True
     End Sub
 
 End Class

@@ -50,6 +50,7 @@ Public Class SelectItemsForm
     ' Display help when help button is clicked
     Private Sub SelectItemsForm_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
         ShowWebHelp(Me, "SelectItemsToAdd")
+        e.Cancel = True
     End Sub
 
     Private Sub lstvItemsList_ItemSelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles lstvItemsList.ItemSelectionChanged

@@ -352,6 +352,7 @@ Public Class SelectSavedListRecipe
 
         'Show the help
         PublicModule.ShowWebHelp(Me, strHelpTarget)
+        e.Cancel = True
 
     End Sub
 

@@ -13,6 +13,7 @@ Public Class SelectStoreForm
 
     Private Sub SelectStoreForm_HelpButtonClicked(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.HelpButtonClicked
         ShowWebHelp(Me, "Stores_SelectStore")
+        e.Cancel = True
     End Sub
 
     Private Sub lstvStores_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstvStores.DoubleClick

@@ -187,10 +187,11 @@ Public Class frmImportData
 
          'Save MasterListItemsOriginal to MasterListItems
          MasterListItems.Clear()
-         ' Rows added before the failure are discarded by rebuilding each table from its snapshot.
-         MasterListItems = MasterListItemsOriginal.Copy
+         ' Rows added before the failure are discarded by refilling each table of dSet from its
+         ' snapshot.
+         MasterListItems.Merge(MasterListItemsOriginal)
          ItemAisleMappings.Clear()
-         ItemAisleMappings = ItemAisleMappingsOriginal.Copy
+         ItemAisleMappings.Merge(ItemAisleMappingsOriginal)
 
          'Set DialogResult to None -- means we're not done yet.
          Me.DialogResult = DialogResult.None
@@ -206,10 +207,10 @@ Public Class frmImportData
 
          'Nope.  Revert to the original table.
          MasterListItems.Clear()
-         MasterListItems = MasterListItemsOriginal.Copy
+         MasterListItems.Merge(MasterListItemsOriginal)
 
          ItemAisleMappings.Clear()
-         ItemAisleMappings = ItemAisleMappingsOriginal.Copy
+         ItemAisleMappings.Merge(ItemAisleMappingsOriginal)
 
          ' The backup was refused or failed, so the tables are restored and the dialog stays open.
          Me.DialogResult = DialogResult.None
@@ -218,8 +219,8 @@ Public Class frmImportData
       End If
 
       SetMouseCursor(Me, 1)
-      ' The save happens only after a backup exists. On failure the dialog stays open so the user
-      ' can retry or cancel.
+      ' The save happens only after a backup exists. On failure the tables are restored and the
+      ' dialog stays open so the user can retry or cancel.
       If Not SaveDataFileSuccessful(dSet, SaveException) Then
 
          'Ensure we have the regular mouse pointer
@@ -227,6 +228,12 @@ Public Class frmImportData
 
          'Let the user know we blew it
          ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", SaveException)
+
+         'Revert to the original tables, so that OK again adds the rows once and Cancel drops them.
+         MasterListItems.Clear()
+         MasterListItems.Merge(MasterListItemsOriginal)
+         ItemAisleMappings.Clear()
+         ItemAisleMappings.Merge(ItemAisleMappingsOriginal)
 
          'Set the FromResult to None -- means we're not done yet.
          Me.DialogResult = DialogResult.None
@@ -511,6 +518,8 @@ Public Class frmImportData
             End If
 
          Catch Ex As Exception
+            ' A line that cannot be read is named itself, not by the item of the line before.
+            If TypeOf Ex Is FileIO.MalformedLineException Then strName = Trim(MyReader.ErrorLine)
             If strName <> "" Then
                strMsg2 = strMsg2 & InApostrophes(strName) & NOT_PROPERLY_DEFINED
             End If
@@ -565,6 +574,7 @@ Public Class frmImportData
                                                Handles MyBase.HelpButtonClicked
 
       ShowWebHelp(Me, "Stores_ImportStoreData")
+      e.Cancel = True
 
    End Sub
 

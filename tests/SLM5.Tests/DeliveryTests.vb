@@ -67,6 +67,37 @@ Public Class DeliveryTests
     End Sub
 
     <Fact>
+    Public Sub AnExtraItemTakesItsAisleInThisStore()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                ' The copy maps every item in both stores; "yogurt" is in aisle 4 of each.
+                StoreTests.CreateStore(frm, "Second Shop", "Shelbyville", Function(d) d.rbIncludeAisles)
+                MainWindowTests.AddItems(frm, "tea")
+                SLM5.My.MySettings.Default.Add_Extra_Items = "Yes"
+                Dim strCopied As String = ""
+                Using New DialogAnswers(Sub(f)
+                                            DirectCast(f, ExtraItemsForm).txtExtraItems.Text = "yogurt"
+                                            DirectCast(f, ExtraItemsForm).chkAddToStore.Checked = True
+                                            DirectCast(f, ExtraItemsForm).butOK.PerformClick()
+                                        End Sub,
+                                        Sub(f)
+                                            Click(f, "butCopyClipboard_Click")
+                                            strCopied = Clipboard.GetText()
+                                            f.Close()
+                                        End Sub,
+                                        Sub(f) f.Close())
+                    Click(frm, "butPrintList_Click")
+                End Using
+                Dim intYoghurt As Integer = CInt(TableLookUp(MasterListItems, "ItemName", "yogurt", "ItemID"))
+                Assert.Single(ItemAisleMappings.Select("StoreID=2 AND ItemID=" & intYoghurt))
+                Assert.Contains("4:" & vbNewLine & "    yogurt", strCopied)
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PrintToThePdfPrinterAndPreview()
         OnUiThread(
             Sub()
@@ -136,11 +167,13 @@ Public Class DeliveryTests
                 Dim strMail As String = "/tmp/slm5-mail"
                 Dim before As New HashSet(Of String)(If(Directory.Exists(strMail), Directory.GetFiles(strMail), {}))
                 Dim booSendWithBadAddress As Boolean = True
+                Dim booPasswordHidden As Boolean
                 Dim dialogs As DialogAnswers = Deliver(frm,
                     Sub(dlg)
                         dlg.tabOutputMethod.SelectedIndex = 1
                         dlg.txtGmailAddress.Text = "me@mail.example"
                         dlg.txtGmailPassword.Text = "app password"
+                        booPasswordHidden = dlg.txtGmailPassword.UseSystemPasswordChar OrElse dlg.txtGmailPassword.PasswordChar <> ChrW(0)
                         dlg.txtGmailName.Text = "Pat"
                         dlg.txtRecipientEmail.Text = "not an address"
                         booSendWithBadAddress = dlg.butSendEmail.Enabled
@@ -149,6 +182,7 @@ Public Class DeliveryTests
                     End Sub,
                     Sub(f) f.Close())
                 Assert.False(booSendWithBadAddress)
+                Assert.True(booPasswordHidden)
                 Assert.Equal("Your shopping list has been sent to shopper@mail.example", dialogs.Seen(1))
                 Dim strEml As String = Directory.GetFiles(strMail).Single(Function(p) Not before.Contains(p))
                 Dim strMessage As String = File.ReadAllText(strEml)

@@ -80,6 +80,13 @@ Public Class EditStoreTests
                         Click(dlg, "butCategoryAdd_Click")
                         SelectRow(dlg.lstCategories, "Deli")
                         Click(dlg, "butCategoryRemove_Click")
+                        ' Renaming a category without an image, after looking at one with an image, keeps it without.
+                        SelectRow(dlg.lstCategories, "Fish")
+                        Click(dlg, "butCategoryRemoveImage_Click")
+                        SelectRow(dlg.lstCategories, "Dairy")
+                        SelectRow(dlg.lstCategories, "Fish")
+                        dlg.txtCategoryName.Text = "Fish & Chips"
+                        Click(dlg, "butCategoryUpdate_Click")
                         dlg.TabControlEditStore.SelectedIndex = 3
                         dlg.txtStorePrintNote.Text = "Closed Sundays"
                         dlg.txtStoreCity.Text = "Capital City"
@@ -91,6 +98,7 @@ Public Class EditStoreTests
                 Dim aisles As List(Of String) = DefinedAisles.Select("StoreID=1", "Sequence").Select(Function(r) CStr(r("AisleName"))).ToList()
                 Assert.Equal({"2", "1", "3"}, aisles.Take(3))
                 Assert.Equal({"12", "13", "14", "Garden centre", "?Unknown"}, aisles.Skip(11))
+                Assert.Equal("", TableLookUp(DefinedCategories, "CategoryName", "Fish & Chips", "Image"))
                 Assert.NotEqual("", TableLookUp(DefinedCategories, "CategoryName", "Spices", "CategoryID"))
                 Assert.Equal("", TableLookUp(DefinedCategories, "CategoryName", "Deli", "CategoryID"))
                 Assert.Equal("Closed Sundays", gstrCurrentStorePrintNote)
@@ -98,13 +106,19 @@ Public Class EditStoreTests
                 Assert.Contains("<PrintNote>Closed Sundays</PrintNote>", File.ReadAllText(gstrAppDataFilePath))
 
                 ' Cancel after an edit asks first, then drops the edit.
+                Dim booNameMarked As Boolean
                 Dim cancelled As DialogAnswers = EditStore(frm,
                     Sub(dlg)
                         dlg.txtStorePrintNote.Text = "Never saved"
+                        ' A name left empty is marked when the box is left.
+                        dlg.txtStoreName.Text = " "
+                        CallPrivate(dlg.txtStoreName, "OnLostFocus", EventArgs.Empty)
+                        booNameMarked = dlg.txtStoreName.BackColor <> SystemColors.Window
                         dlg.butCancel.PerformClick()
                     End Sub,
                     Sub(f) ClickButton(f, "Yes"))
                 Assert.StartsWith("You have made changes that have not yet been saved", cancelled.Seen(1))
+                Assert.True(booNameMarked)
                 Assert.Equal("Closed Sundays", gstrCurrentStorePrintNote)
                 frm.Dispose()
             End Sub)

@@ -74,6 +74,16 @@ Public Class MainWindowTests
                     Click(frm, "butComment_Click")
                 End Using
                 Assert.Equal({"eggs|", "milk|"}, ShoppingList(frm).OrderBy(Function(s) s))
+                ' An item on the list twice: each entry gets the comment, though the first one edited sorts after the other.
+                AddItems(frm, "milk")
+                SelectOnly(frm, "milk")
+                Using New DialogAnswers(Sub(f)
+                                            DirectCast(f, CommentForm).txtComment.Text = "fresh"
+                                            DirectCast(f, CommentForm).butOK.PerformClick()
+                                        End Sub)
+                    Click(frm, "butComment_Click")
+                End Using
+                Assert.Equal({"eggs|", "milk|fresh", "milk|fresh"}, ShoppingList(frm).OrderBy(Function(s) s))
                 frm.Dispose()
             End Sub)
     End Sub
@@ -126,6 +136,10 @@ Public Class MainWindowTests
                 Assert.DoesNotContain("bread", dairy)
                 CallPrivate(frm, "butShowAllCategories_Click", frm.butCategoriesAll, EventArgs.Empty)
                 Assert.Equal(183, frm.lstMasterList.Items.Count)
+                ' A category whose name is part of one already placed ("Canned Foods") gets its button too.
+                DefinedCategories.Select("CategoryName='Deli'")(0)("CategoryName") = "Foods"
+                CallPrivate(frm, "PopulateWindowDisplay")
+                Assert.Equal("Foods", frm.butCategory12.Text)
                 frm.Dispose()
             End Sub)
     End Sub
@@ -219,6 +233,12 @@ Public Class MainWindowTests
                 Using New DialogAnswers(Sub(f) ClickButton(f, "OK"))
                     Click(frm, "InsertSavedListMenuItem_Click")
                 End Using
+                ' A list whose items were all removed from the store inserts nothing, and the list keeps working.
+                SavedLists.Rows.Add(9, "Emptied", 1, 1, Now, Now)
+                Using New DialogAnswers(PickFirstSaved)
+                    Click(frm, "InsertSavedListMenuItem_Click")
+                End Using
+                Assert.False(GetPrivate(frm, "booSkipSelectedItemUpdateCode"))
                 frm.Dispose()
             End Sub)
     End Sub
@@ -251,6 +271,51 @@ Public Class MainWindowTests
                 End Using
                 Assert.Equal(0, SavedLists.Rows.Count)
                 Assert.Equal(0, SavedListItems.Rows.Count)
+                frm.Dispose()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnAbortedBackupKeepsTheDataAsItWas()
+        OnUiThread(
+            Sub()
+                NewUserData()
+                Dim frm As MainForm = StartMainForm()
+                AddItems(frm, "milk", "eggs")
+                Using New DialogAnswers(SaveListAs("Weekly"))
+                    Click(frm, "SaveCurrentListMenuItem_Click")
+                End Using
+                ' The data file can no longer be backed up, and each time the user declines to save without a backup.
+                File.Delete(gstrAppDataFilePath)
+                Dim No As Action(Of Form) = Sub(f) ClickButton(f, "No")
+                AddItems(frm, "tea")
+                Using New DialogAnswers(SaveListAs("Second"), No)
+                    Click(frm, "SaveCurrentListMenuItem_Click")
+                End Using
+                Assert.True(GetPrivate(frm, "booShoppingListChanged"))
+                Using New DialogAnswers(PickFirstSaved, Sub(f) ClickButton(f, "Yes"), No)
+                    Click(frm, "DeleteSavedListMenuItem_Click")
+                End Using
+                SLM5.My.MySettings.Default.Add_Extra_Items = "Yes"
+                Using New DialogAnswers(Sub(f)
+                                            DirectCast(f, ExtraItemsForm).txtExtraItems.Text = "sparklers"
+                                            DirectCast(f, ExtraItemsForm).chkAddToStore.Checked = True
+                                            DirectCast(f, ExtraItemsForm).butOK.PerformClick()
+                                        End Sub, No, Sub(f) f.Close())
+                    Click(frm, "butPrintList_Click")
+                End Using
+                StoreTests.CreateStore(frm, "Second Shop", "Shelbyville", Function(d) d.rbEmptyStore, No)
+                Assert.False(File.Exists(gstrAppDataFilePath))
+                Assert.Equal(1, gintCurrentStoreID)
+                Assert.Equal(1, gintNumberOfStores)
+                Assert.Equal("Corner Market - Shopping List Manager", frm.Text)
+                ' The tables the program works on are still those of the data set, as before.
+                Assert.Equal({"Weekly"}, dSet.Tables("SavedList").Select().Select(Function(r) CStr(r("ListName"))))
+                Assert.Equal(2, dSet.Tables("SavedListItem").Select().Length)
+                Assert.Equal(183, dSet.Tables("MasterListItem").Select().Length)
+                Assert.Equal(1, dSet.Tables("Store").Select().Length)
+                Assert.Same(MasterListItems, dSet.Tables("MasterListItem"))
+                Assert.Same(SavedLists, dSet.Tables("SavedList"))
                 frm.Dispose()
             End Sub)
     End Sub

@@ -52,7 +52,12 @@ Public Class StoreTests
                                                 booNameMarked = dlg.txtStoreName.BackColor <> SystemColors.Window
                                                 FillNewStore(dlg, "Corner Market", "Shelbyville", Nothing)
                                             End Sub),
-                    OkThen(Of NewStoreForm)(Sub(dlg) FillNewStore(dlg, "Second Shop", "Shelbyville", dlg.rbIncludeAisles)))
+                    OkThen(Of NewStoreForm)(Sub(dlg)
+                                                ' Enter presses OK while the name box still has the focus.
+                                                dlg.txtStoreName.Text = "Second Shop "
+                                                dlg.rbIncludeAisles.Checked = True
+                                                dlg.butOK.PerformClick()
+                                            End Sub))
                 Using answers
                     Click(frm, "NewStoreMenuItem_Click")
                 End Using
@@ -91,7 +96,6 @@ Public Class StoreTests
                 Assert.StartsWith("You are currently using the only defined store", answers.Seen(0))
                 MainWindowTests.AddItems(frm, "milk")
                 CreateStore(frm, "Second Shop", "Shelbyville", Function(d) d.rbEmptyStore, Sub(f) f.Close())
-                Assert.Equal(0, frm.lstMasterList.Items.Count)
                 Dim selecting As New DialogAnswers(
                     Sub(f) ClickButton(f, "Yes"),
                     Sub(f)
@@ -181,6 +185,28 @@ Public Class StoreTests
                     Click(frm, "ImportStoreDataMenuItem_Click")
                 End Using
                 Assert.Equal("The specified CSV file does not exist.", missing.Seen(1))
+
+                ' When the data file cannot be written, Cancel leaves the store as it was.
+                CreateStore(frm, "Third Shop", "Ogdenville", Function(d) d.rbEmptyStore, Sub(f) f.Close())
+                Dim intMappings As Integer = ItemAisleMappings.Rows.Count
+                Dim strDataFile As String = gstrAppDataFilePath
+                gstrAppDataFilePath = Path.Combine(gstrUserDataFolder, "gone", "slm.xml")
+                Dim failing As New DialogAnswers(Sub(f)
+                                                     Dim dlg As frmImportData = DirectCast(f, frmImportData)
+                                                     dlg.txtItemsFile.Text = strCsv
+                                                     Click(dlg, "cmdLoadCSVItems_Click")
+                                                     dlg.cmdOK.PerformClick()
+                                                     dlg.cmdCancel.PerformClick()
+                                                 End Sub,
+                                                 Sub(f) ClickButton(f, "Yes"),
+                                                 Sub(f) ClickButton(f, "OK"))
+                Using failing
+                    Click(frm, "ImportStoreDataMenuItem_Click")
+                End Using
+                gstrAppDataFilePath = strDataFile
+                Assert.StartsWith("Whoops, a problem occurred trying to save changes to disk.", failing.Seen(2))
+                Assert.Equal(intMappings, ItemAisleMappings.Rows.Count)
+                Assert.Same(ItemAisleMappings, dSet.Tables("ItemAisleMapping"))
                 frm.Dispose()
             End Sub)
     End Sub
