@@ -70,7 +70,9 @@ Public Class EditStoreTests
                         dlg.TabControlEditStore.SelectedIndex = 1
                         dlg.txtAisle.Text = "Garden centre"
                         dlg.comboAfter.SelectedItem = "12"
-                        Click(dlg, "butAisleAdd_Click")
+                        ' Enter in the aisle name adds it; a second Enter, in the emptied box, adds nothing.
+                        CallPrivate(dlg, "Aisle_Add_Via_KeyPress", dlg.txtAisle, New KeyPressEventArgs(ChrW(13)))
+                        CallPrivate(dlg, "Aisle_Add_Via_KeyPress", dlg.txtAisle, New KeyPressEventArgs(ChrW(13)))
                         SelectRow(dlg.lstAisles, "2")
                         Click(dlg, "butAisleUp_Click")
                         dlg.txtLastNumberedAisle.Text = "14"
