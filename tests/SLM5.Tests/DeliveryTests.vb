@@ -37,12 +37,7 @@ Public Class DeliveryTests
                 Dim strCopied As String = ""
                 Dim dialogs As New DialogAnswers(
                     Sub(f) ClickButton(f, "Yes"),
-                    Sub(f)
-                        Dim dlg As ExtraItemsForm = DirectCast(f, ExtraItemsForm)
-                        dlg.txtExtraItems.Text = "birthday candles" & vbCrLf & "sparklers"
-                        dlg.chkAddToStore.Checked = True
-                        dlg.butOK.PerformClick()
-                    End Sub,
+                    ExtraItemsToStore("birthday candles" & vbCrLf & "sparklers"),
                     Sub(f)
                         Click(f, "butCopyClipboard_Click")
                         strCopied = Clipboard.GetText()
@@ -77,11 +72,7 @@ Public Class DeliveryTests
                 MainWindowTests.AddItems(frm, "tea")
                 SLM5.My.MySettings.Default.Add_Extra_Items = "Yes"
                 Dim strCopied As String = ""
-                Using New DialogAnswers(Sub(f)
-                                            DirectCast(f, ExtraItemsForm).txtExtraItems.Text = "yogurt"
-                                            DirectCast(f, ExtraItemsForm).chkAddToStore.Checked = True
-                                            DirectCast(f, ExtraItemsForm).butOK.PerformClick()
-                                        End Sub,
+                Using New DialogAnswers(ExtraItemsToStore("yogurt"),
                                         Sub(f)
                                             Click(f, "butCopyClipboard_Click")
                                             strCopied = Clipboard.GetText()

@@ -55,10 +55,7 @@ Public Class MainWindowTests
                 Dim frm As MainForm = StartMainForm()
                 AddItems(frm, "milk", "eggs")
                 SelectOnly(frm, "milk")
-                Using New DialogAnswers(Sub(f)
-                                            DirectCast(f, CommentForm).txtComment.Text = "large"
-                                            DirectCast(f, CommentForm).butOK.PerformClick()
-                                        End Sub,
+                Using New DialogAnswers(CommentAs("large"),
                                         Sub(f)
                                             ' The comments differ, so the warning says all get the new one.
                                             DirectCast(f, CommentForm).txtComment.Text = "weekly"
@@ -77,10 +74,7 @@ Public Class MainWindowTests
                 ' An item on the list twice: each entry gets the comment, though the first one edited sorts after the other.
                 AddItems(frm, "milk")
                 SelectOnly(frm, "milk")
-                Using New DialogAnswers(Sub(f)
-                                            DirectCast(f, CommentForm).txtComment.Text = "fresh"
-                                            DirectCast(f, CommentForm).butOK.PerformClick()
-                                        End Sub)
+                Using New DialogAnswers(CommentAs("fresh"))
                     Click(frm, "butComment_Click")
                 End Using
                 Assert.Equal({"eggs|", "milk|fresh", "milk|fresh"}, ShoppingList(frm).OrderBy(Function(s) s))
@@ -174,10 +168,7 @@ Public Class MainWindowTests
                 Dim frm As MainForm = StartMainForm()
                 AddItems(frm, "milk", "eggs")
                 SelectOnly(frm, "milk")
-                Using New DialogAnswers(Sub(f)
-                                            DirectCast(f, CommentForm).txtComment.Text = "2 l"
-                                            DirectCast(f, CommentForm).butOK.PerformClick()
-                                        End Sub)
+                Using New DialogAnswers(CommentAs("2 l"))
                     Click(frm, "butComment_Click")
                 End Using
                 Dim booOKEnabledWhileEmpty As Boolean = True
@@ -297,11 +288,7 @@ Public Class MainWindowTests
                     Click(frm, "DeleteSavedListMenuItem_Click")
                 End Using
                 SLM5.My.MySettings.Default.Add_Extra_Items = "Yes"
-                Using New DialogAnswers(Sub(f)
-                                            DirectCast(f, ExtraItemsForm).txtExtraItems.Text = "sparklers"
-                                            DirectCast(f, ExtraItemsForm).chkAddToStore.Checked = True
-                                            DirectCast(f, ExtraItemsForm).butOK.PerformClick()
-                                        End Sub, No, Sub(f) f.Close())
+                Using New DialogAnswers(ExtraItemsToStore("sparklers"), No, Sub(f) f.Close())
                     Click(frm, "butPrintList_Click")
                 End Using
                 StoreTests.CreateStore(frm, "Second Shop", "Shelbyville", Function(d) d.rbEmptyStore, No)

@@ -142,6 +142,23 @@ Public Module TestHost
                End Sub
     End Function
 
+    ' Types the comment in the Comment dialog and confirms it.
+    Public Function CommentAs(ByVal strComment As String) As Action(Of Form)
+        Return Sub(f)
+                   DirectCast(f, CommentForm).txtComment.Text = strComment
+                   DirectCast(f, CommentForm).butOK.PerformClick()
+               End Sub
+    End Function
+
+    ' Types the extra items and adds them to the current store too.
+    Public Function ExtraItemsToStore(ByVal strItems As String) As Action(Of Form)
+        Return Sub(f)
+                   DirectCast(f, ExtraItemsForm).txtExtraItems.Text = strItems
+                   DirectCast(f, ExtraItemsForm).chkAddToStore.Checked = True
+                   DirectCast(f, ExtraItemsForm).butOK.PerformClick()
+               End Sub
+    End Function
+
     ' Answers a message box with OK, then goes on in the dialog that is still open beneath it.
     Public Function OkThen(Of T As Form)(ByVal nextStep As Action(Of T)) As Action(Of Form)
         Return Sub(f)
