@@ -20,7 +20,7 @@ Partial Public Class EditStoreForm
         End If
 
     End Sub
-    Private Sub butAisleReplace_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butAisleUpdate.Click
+    Private Sub butAisleUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butAisleUpdate.Click
 
         UpdateAisle()
 
@@ -256,14 +256,14 @@ Partial Public Class EditStoreForm
             Exit Sub
         End If
         If intNewHighest > intHighestAisleNumber Then ' adding aisles
-            SetMouseCursor(Me, 1)
+            SetMouseCursor(Me, enumMouseCursor.Hourglass)
             ' Each new aisle is named by its number and placed after the aisle numbered one less.
             ' Raising the highest from 3 to 5 adds "4" after "3", then "5" after "4".
             For intLoopVar = intHighestAisleNumber + 1 To intNewHighest
                 AddAisleToList(CStr(intLoopVar), CStr(intLoopVar - 1)) ' add each in turn
             Next
             intHighestAisleNumber = intNewHighest
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
         ElseIf intNewHighest < intHighestAisleNumber Then
             intHowManyAislesToRemove = intHighestAisleNumber - intNewHighest
             If intHowManyAislesToRemove = 1 Then
@@ -273,7 +273,7 @@ Partial Public Class EditStoreForm
                 & intHowManyAislesToRemove & DIALOG_CONFIRM_REMOVE_AISLES3
             End If
             If UserAnsweredAlertYes(strConfirmationMsg, DIALOG_CONFIRM_REMOVE_AISLES_TITLE) Then
-                SetMouseCursor(Me, 1)
+                SetMouseCursor(Me, enumMouseCursor.Hourglass)
                 ' This removes aisles whose names are the numbers above the new highest, and skips
                 ' numbers with no matching aisle. Lowering 5 to 3 removes "4" and "5".
                 For intLoopVar = intNewHighest + 1 To intHighestAisleNumber
@@ -288,7 +288,7 @@ Partial Public Class EditStoreForm
                         booSuspendAisleClick = False
                     End If
                 Next
-                SetMouseCursor(Me, 0)
+                SetMouseCursor(Me, enumMouseCursor.Arrow)
                 intHighestAisleNumber = intNewHighest
                 FlagChangesMade()
                 If lstAisles.Items.Count > 0 Then

@@ -14,7 +14,7 @@ Partial Public Class EditStoreForm
         Dim itemsFoundListViewItem As ListViewItem
         Dim intUnknownAisleID As Integer
 
-        SetMouseCursor(Me, 1)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
         ' One row per mapping in another store, so an item stocked in several other stores appears
         ' once per store. The query is deferred and runs again for Count and for the For Each
@@ -31,7 +31,7 @@ Partial Public Class EditStoreForm
                       .ThisCategoryName = DefinedCategory.Field(Of String)("CategoryName")}
 
         If items.Count = 0 Then
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
             ShowMessageBox(DIALOG_NO_OTHER_ITEMS, DIALOG_OTHER_ITEMS_TITLE)
             Exit Sub
         End If
@@ -100,13 +100,13 @@ Partial Public Class EditStoreForm
         ' The query can return rows yet leave this list empty when every item is already mapped to
         ' the current store.
         If SelectItemsForm.lstvItemsList.Items.Count = 0 Then
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
             ShowMessageBox(DIALOG_NO_OTHER_ITEMS, DIALOG_OTHER_ITEMS_TITLE)
             Exit Sub
         End If
 
         ' Show the Select Items form to the user
-        SetMouseCursor(Me, 0)
+        SetMouseCursor(Me, enumMouseCursor.Arrow)
 
         ' Obtain the ID of the '(unknown aisle number)'
         intUnknownAisleID = GetStoreUnknownAisleID()
@@ -245,8 +245,8 @@ Partial Public Class EditStoreForm
         Dim intNumberOfRecipesUsingItem As Integer
 
         ' Count the number of lists using this item
-        intNumberOfListsUsingItem = NumberOfItemsUsing(1, intItemID)
-        intNumberOfRecipesUsingItem = NumberOfItemsUsing(3, intItemID)
+        intNumberOfListsUsingItem = NumberOfItemsUsing(QUERY_SAVEDLISTS_WITH_ITEM_THISSTORE, intItemID)
+        intNumberOfRecipesUsingItem = NumberOfItemsUsing(QUERY_RECIPES_WITH_ITEM_THISSTORE, intItemID)
 
         If intNumberOfListsUsingItem <> 0 Then
             If intNumberOfListsUsingItem = 1 Then
@@ -421,7 +421,7 @@ Partial Public Class EditStoreForm
         intAisleID = CType(lstAisles.Items(intIndex).SubItems(1).Text, Integer)
 
         ' Count the number of items using this aisle
-        intNumberOfItemsUsingAisle = NumberOfItemsUsing(5, intAisleID)
+        intNumberOfItemsUsingAisle = NumberOfItemsUsing(QUERY_ITEMS_IN_AISLE_THISSTORE, intAisleID)
 
         ' Only a count above one prompts. With zero or one item the aisle is removed straight
         ' away.

@@ -60,20 +60,20 @@ Partial Public Class EditStoreForm
          Return False
       End If
 
-      SetMouseCursor(Me, 1)
+      SetMouseCursor(Me, enumMouseCursor.Hourglass)
       ' back up the data file just in case
       Try
          ' The True argument overwrites any existing file with the same backup name.
          My.Computer.FileSystem.CopyFile(gstrAppDataFilePath, Path.Combine(gstrUserDataFolder, NextBackupFileName("slm.xml")), True)
       Catch ex As Exception
-         SetMouseCursor(Me, 0)
+         SetMouseCursor(Me, enumMouseCursor.Arrow)
          If Not UserAnsweredYesAfterError("Whoops, a problem occurred trying to back up your data before saving your latest changes to disk.",
                                           "Proceed with saving changes anyway?",
                                           ex, "Shopping List Manager") Then Return False
       End Try
 
       ' The cursor is set again because the error path above reset it before its dialog.
-      SetMouseCursor(Me, 1)
+      SetMouseCursor(Me, enumMouseCursor.Hourglass)
       ' First update dataset with new info
       Dim ThisStoreRow() As DataRow
 
@@ -109,7 +109,7 @@ Partial Public Class EditStoreForm
       ' On failure the row edits stay in dsetEdit, and the flags and buttons keep their state, so
       ' the user can save again.
       If Not SaveDataFileSuccessful(dsetEdit, pExceptionMessage) Then
-         SetMouseCursor(Me, 0)
+         SetMouseCursor(Me, enumMouseCursor.Arrow)
          ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", pExceptionMessage)
          Return False
       End If
@@ -117,7 +117,7 @@ Partial Public Class EditStoreForm
       booStoreFileModified = True
       ' Changes are now on disk, so Cancel would no longer discard anything.
       butCancel.Text = BUTTON_CLOSE
-      SetMouseCursor(Me, 0)
+      SetMouseCursor(Me, enumMouseCursor.Arrow)
       ResetFlagsAndButtons()
       Return True
    End Function
@@ -173,7 +173,7 @@ Partial Public Class EditStoreForm
    ''' </summary>
    Private Function NumberOfItemsUsing(ByVal ThisQueryType As Integer, ByVal ThisID As Integer) As Integer
       Select Case ThisQueryType
-         Case 1 ' Return count of saved lists in this store holding this item
+         Case QUERY_SAVEDLISTS_WITH_ITEM_THISSTORE ' Return count of saved lists in this store holding this item
             Dim distinctCategoryItemsListsJoined = From editSavedLists In editSavedLists
                           Join editSavedListItems In editSavedListItems
                           On editSavedLists.Field(Of Integer)("ListID") Equals editSavedListItems.Field(Of Integer)("ListID")
@@ -191,7 +191,7 @@ Partial Public Class EditStoreForm
             Return distinctCategoryStoresListsJoined.Select(Function(e) New With {Key .ThisListID = e.editSavedLists.Field(Of Integer)("ListID"), .ThisStoreID = e.editSavedLists.Field(Of Integer)("StoreID")}) _
                                       .Count
 
-         Case 3 ' Return count of recipes in this store holding this item
+         Case QUERY_RECIPES_WITH_ITEM_THISSTORE ' Return count of recipes in this store holding this item
 
             Dim distinctStoreItemsListsJoined = From editSavedLists In editSavedLists
                          Join editSavedListItems In editSavedListItems
@@ -210,7 +210,7 @@ Partial Public Class EditStoreForm
             Return distinctStoreItemsListsJoined.Select(Function(e) New With {Key .ThisListID = e.editSavedLists.Field(Of Integer)("ListID")}) _
                                                 .Count
 
-         Case 5 ' Return count of items mapped to this aisle
+         Case QUERY_ITEMS_IN_AISLE_THISSTORE ' Return count of items mapped to this aisle
             Dim dsetItemsThisAisle = From ItemAisleMapping In editItemAisleMappings _
                                  Where ItemAisleMapping.Field(Of Integer)("AisleID") = ThisID
 
@@ -226,7 +226,7 @@ Partial Public Class EditStoreForm
             Return itemListAisle.Select(Function(e) New With {Key .ThisItemID = e.MasterListItem.Field(Of Integer)("ItemID")}) _
                                       .Count
 
-         Case 7  ' Return count of items in a category in the master list
+         Case QUERY_ITEMS_IN_CATEGORY_ALLSTORES  ' Return count of items in a category in the master list
             Dim dsetItemsThisAisle = From MasterListItem In editMasterListItems
                                      Where MasterListItem.Field(Of Integer)("CategoryID") = ThisID
 
@@ -239,7 +239,7 @@ Partial Public Class EditStoreForm
    Private Sub EditStoreForm_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
       ArrangeFormControls()
       butCancel.Text = BUTTON_CANCEL
-      TabControlEditStore.SelectedIndex = 0
+      TabControlEditStore.SelectedIndex = enumEditStoreTabs.Items
       SetControlFocus()
    End Sub
 

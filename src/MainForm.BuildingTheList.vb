@@ -158,7 +158,7 @@ Partial Public Class MainForm
             End If
         End If
         'Make sure we're not already at 5 digits as there are limits to what can be displayed on the screen
-        If Len(lblQuickComment.Text) < 5 Then
+        If Len(lblQuickComment.Text) < MAX_QUICK_COMMENT_LENGTH Then
             lblQuickComment.Text &= strChar
             pictClearQuickComment.Visible = True
             ' The up-arrow cursor shows that a quantity is waiting. ClearQuickComment restores the

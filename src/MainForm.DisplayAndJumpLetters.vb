@@ -76,7 +76,7 @@ Partial Public Class MainForm
                 For Each CategoryStoreMapping In query
                     ' Only the sixteen buttons are ever filled. Later categories in sequence order
                     ' get no button.
-                    If i <= 16 Then
+                    If i <= NUM_CATEGORY_BUTTONS Then
                         Dim strButtonName = "butCategory" & i.ToString("D2")
                         ' A category is skipped when its whole name already occurs in the tab-separated
                         ' string of names placed so far, so a category repeated by the join gets only
@@ -159,7 +159,7 @@ Partial Public Class MainForm
 
         Dim tempMenuFont As Drawing.Font = lstMasterList.Font
 
-        SetMouseCursor(Me, 1)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
         If intCategory = 0 Then
             pictTriangle.Visible = False
@@ -292,7 +292,7 @@ Partial Public Class MainForm
 
         txtQuickFind.Text = ""
 
-        SetMouseCursor(Me, 0)
+        SetMouseCursor(Me, enumMouseCursor.Arrow)
     End Sub
 
     Private Sub AutoSetMainListColumnWidth()
@@ -304,7 +304,7 @@ Partial Public Class MainForm
         Dim tempMenuFont As Drawing.Font = lstMasterList.Font
 
         If lstMasterList.Items.Count() > 0 Then
-            SetMouseCursor(Me, 1)
+            SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
             For intCount = 0 To lstMasterList.Items.Count - 1
                 intStringWidth = TextRenderer.MeasureText(lstMasterList.Items(intCount).ToString, tempMenuFont).Width
@@ -313,7 +313,7 @@ Partial Public Class MainForm
                 End If
             Next
             lstMasterList.ColumnWidth = intMaxStringWidth
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
         Else
             ' An empty list falls back to 21 times the font size. For example, 8.25 gives
             ' CInt(173.25) = 173.

@@ -17,7 +17,7 @@ Partial Public Class MainForm
 
         ' The busy cursor set here is reset on both exits: in the Catch before Exit Sub, and after
         ' the Try before the dialog opens.
-        SetMouseCursor(Me, 1)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
         Try
 
@@ -222,7 +222,7 @@ Partial Public Class MainForm
             EditStoreForm.comboCategory.Items.Add("(none)")
 
         Catch ex As Exception
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
             ' strWhichVersion names the stage that failed (Items, Aisles or Categories). Exit Sub
             ' means the editor is never shown with partly loaded lists.
             AttemptToLoadAnotherDataFile(ERROR_UNABLE_TO_EDIT_STORE_DATA1 & strWhichVersion & ": " & _
@@ -230,7 +230,7 @@ Partial Public Class MainForm
             Exit Sub
         End Try
 
-        SetMouseCursor(Me, 0)
+        SetMouseCursor(Me, enumMouseCursor.Arrow)
 
         ' Only a Yes result applies the edits to the shopping list and the main display. Any other
         ' result skips both.
@@ -309,7 +309,7 @@ Partial Public Class MainForm
         With NewStoreForm
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Try
-                    SetMouseCursor(Me, 1)
+                    SetMouseCursor(Me, enumMouseCursor.Hourglass)
                     ' Each new ID is one above the highest in use. For example, if the highest
                     ' AisleID is 57, the first new aisle gets 58, and each counter goes up by one
                     ' for every row added.
@@ -551,10 +551,10 @@ Partial Public Class MainForm
                         ' If the save fails, the error is shown, but the changes made in memory
                         ' are kept.
                         If Not SaveDataFileSuccessful(dSet, SaveException) Then
-                            SetMouseCursor(Me, 0)
+                            SetMouseCursor(Me, enumMouseCursor.Arrow)
                             ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", SaveException)
                         Else
-                            SetMouseCursor(Me, 0)
+                            SetMouseCursor(Me, enumMouseCursor.Arrow)
                         End If
                     End If
                 Catch ExceptionDetail As Exception
@@ -564,7 +564,7 @@ Partial Public Class MainForm
                     intStoreID = gintCurrentStoreID
                     booUseDefaultItems = False
 
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
                     ShowUnexpectedError(CREATE_NEW_STORE_FAILED, ExceptionDetail)
                 End Try
                 gintNumberOfStores = StoreInfo.Select().Length

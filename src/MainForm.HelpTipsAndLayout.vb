@@ -368,16 +368,16 @@ Partial Public Class MainForm
     ''' state run it once more.
     ''' </summary>
     Private Sub MainForm_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
-        Static ed As Boolean
+        Static booWasMaximized As Boolean
 
         Call ArrangeFormControlsDuringResize()
 
         If Me.WindowState = FormWindowState.Maximized Then
             Call ArrangeFormControlsAfterResize()
-            ed = True
+            booWasMaximized = True
         Else
-            If ed = True Then
-                ed = False
+            If booWasMaximized = True Then
+                booWasMaximized = False
                 Call ArrangeFormControlsAfterResize()
             End If
         End If

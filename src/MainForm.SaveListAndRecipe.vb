@@ -85,7 +85,7 @@ Partial Public Class MainForm
 
         If pintListItemsToSave > 0 Then
 
-            SetMouseCursor(Me, 1) ' hourglass
+            SetMouseCursor(Me, enumMouseCursor.Hourglass) ' hourglass
 
             pbooListItemsHaveComments = False
             ' cycle through the list items to see if any of them have comments; if so, the user
@@ -99,12 +99,12 @@ Partial Public Class MainForm
                     Exit For
                 End If
             Next
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
 
             ' Any result other than Cancel counts as confirmation.
             If SaveListForm.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
 
-                SetMouseCursor(Me, 1) ' hourglass
+                SetMouseCursor(Me, enumMouseCursor.Hourglass) ' hourglass
 
                 Try
 
@@ -127,7 +127,7 @@ Partial Public Class MainForm
                     ThisSavedLists.Item("StoreID") = gintCurrentStoreID
                     ' These ListType codes match the 1 and 2 passed to
                     ' GoSelectOrDeleteListOrRecipe by the delete handlers.
-                    ThisSavedLists.Item("ListType") = 1 ' shopping list; 2 = recipe
+                    ThisSavedLists.Item("ListType") = enumListType.ShoppingList
                     ThisSavedLists.Item("LastUsed") = Now
                     ThisSavedLists.Item("LastModified") = Now
                     SavedLists.Rows.Add(ThisSavedLists)
@@ -147,7 +147,7 @@ Partial Public Class MainForm
                         SavedListItems.Rows.Add(ThisSavedListItems)
                     Next
 
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
 
                     ' The backup runs before the disk save. If it aborts, the new list and item
                     ' rows are discarded from memory.
@@ -161,20 +161,20 @@ Partial Public Class MainForm
                         ' The list counts as saved only once the backup went ahead.
                         booShoppingListChanged = False
 
-                        SetMouseCursor(Me, 1) ' hourglass
+                        SetMouseCursor(Me, enumMouseCursor.Hourglass) ' hourglass
 
                         ' A failed disk save is only reported. The new rows stay in memory.
                         If SaveDataFileSuccessful(dSet, objException) = False Then
-                            SetMouseCursor(Me, 0)  ' done
+                            SetMouseCursor(Me, enumMouseCursor.Arrow)  ' done
                             ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", objException)
                         Else
-                            SetMouseCursor(Me, 0)  ' done
+                            SetMouseCursor(Me, enumMouseCursor.Arrow)  ' done
                         End If
 
                     End If
 
                 Catch exp As Exception
-                    SetMouseCursor(Me, 0) ' done
+                    SetMouseCursor(Me, enumMouseCursor.Arrow) ' done
                     ShowUnexpectedError(ERROR_UNABLE_TO_SAVE_LIST, exp)
                     ' restore old versions from copies
                     SavedLists.Clear()
@@ -188,7 +188,7 @@ Partial Public Class MainForm
             ' whether successful or not, dispose of the form now
             SaveListForm.Dispose()
 
-            SetMouseCursor(Me, 0) ' done
+            SetMouseCursor(Me, enumMouseCursor.Arrow) ' done
 
         Else
             ' With nothing to save, no dialog is shown.
@@ -198,7 +198,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub DeleteSavedListMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteSavedListMenuItem.Click
-        GoSelectOrDeleteListOrRecipe(1, False)  ' list
+        GoSelectOrDeleteListOrRecipe(enumListType.ShoppingList, False)
     End Sub
 
 #End Region
@@ -206,7 +206,7 @@ Partial Public Class MainForm
 #Region "Recipe Menu"
 
     Private Sub DeletedSavedRecipeMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeletedSavedRecipeMenuItem.Click
-        GoSelectOrDeleteListOrRecipe(2, False)  ' recipe
+        GoSelectOrDeleteListOrRecipe(enumListType.Recipe, False)
     End Sub
 
     Private Sub butSaveRecipe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butSaveRecipe.Click, SaveRecipeEntireListMenuItem.Click
@@ -250,7 +250,7 @@ Partial Public Class MainForm
 
                 Try
 
-                    SetMouseCursor(Me, 1) ' hourglass
+                    SetMouseCursor(Me, enumMouseCursor.Hourglass) ' hourglass
 
                     ThisStrippedListName = Trim(SaveRecipeForm.txtRecipeName.Text)
 
@@ -263,7 +263,7 @@ Partial Public Class MainForm
                     ThisSavedLists.Item("ListID") = ThisNewListID
                     ThisSavedLists.Item("ListName") = ThisStrippedListName
                     ThisSavedLists.Item("StoreID") = gintCurrentStoreID
-                    ThisSavedLists.Item("ListType") = 2 ' recipe; 1 = shopping list
+                    ThisSavedLists.Item("ListType") = enumListType.Recipe
                     ThisSavedLists.Item("LastUsed") = Now
                     ThisSavedLists.Item("LastModified") = Now
                     SavedLists.Rows.Add(ThisSavedLists)
@@ -284,7 +284,7 @@ Partial Public Class MainForm
                         SavedListItems.Rows.Add(ThisSavedListItems)
                     Next
 
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
 
                     ' exit if there's a problem making a backup
                     If AbortAfterUnsuccessfulDataFileBackup(Me) Then
@@ -295,13 +295,13 @@ Partial Public Class MainForm
                         SavedListItems.Merge(ThisSavedListItemsTable)
                     Else
 
-                        SetMouseCursor(Me, 1) ' hourglass
+                        SetMouseCursor(Me, enumMouseCursor.Hourglass) ' hourglass
 
                         If SaveDataFileSuccessful(dSet, objException) = False Then
-                            SetMouseCursor(Me, 0)  ' done
+                            SetMouseCursor(Me, enumMouseCursor.Arrow)  ' done
                             ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", objException)
                         Else
-                            SetMouseCursor(Me, 0)  ' done
+                            SetMouseCursor(Me, enumMouseCursor.Arrow)  ' done
                         End If
 
                         ' Cleared only when the backup went ahead, even if the disk save then
@@ -311,7 +311,7 @@ Partial Public Class MainForm
                     End If
 
                 Catch exp As Exception
-                    SetMouseCursor(Me, 0) ' done
+                    SetMouseCursor(Me, enumMouseCursor.Arrow) ' done
                     ShowUnexpectedError(ERROR_UNABLE_TO_SAVE_RECIPE, exp)
                     ' restore old versions from copies
 

@@ -114,8 +114,8 @@ Partial Public Class MainForm
     Private Sub timerFlash_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timerFlash.Tick
         ' Static keeps the step between ticks: steps 0 to 5 toggle the highlight three times, step
         ' 6 clears it and stops the timer.
-        Static ee As Integer
-        Select Case ee
+        Static intFlashStep As Integer
+        Select Case intFlashStep
             Case 0, 2, 4
                 lstMasterList.SelectedIndex = -1
             Case 1, 3, 5
@@ -123,10 +123,10 @@ Partial Public Class MainForm
             Case 6
                 lstMasterList.SelectedIndex = -1
                 ' Set to -1 so the increment below leaves it at 0 for the next flash.
-                ee = -1
+                intFlashStep = -1
                 timerFlash.Enabled = False
         End Select
-        ee = ee + 1
+        intFlashStep = intFlashStep + 1
     End Sub
 
     Private Sub lstShoppingList_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles lstShoppingList.SelectedIndexChanged
@@ -361,17 +361,15 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ContextMenuMasterListAddItem_Click(sender As System.Object, e As System.EventArgs) Handles ContextMenuMasterListAddItem.Click
-        ' Mode 0 is used for the plain add; modes 1 and 2 are used by the coupon and comment menu
-        ' items below.
-        AddSelectedMasterListItemToShoppingList(0)
+        AddSelectedMasterListItemToShoppingList(ADD_MODE_REGULAR)
     End Sub
 
     Private Sub ContextMenuMasterListAddItemWithCoupon_Click(sender As System.Object, e As System.EventArgs) Handles ContextMenuMasterListAddItemWithCoupon.Click
-        AddSelectedMasterListItemToShoppingList(1)
+        AddSelectedMasterListItemToShoppingList(ADD_MODE_COUPON)
     End Sub
 
     Private Sub ContextMenuMasterListAddItemWithComment_Click(sender As System.Object, e As System.EventArgs) Handles ContextMenuMasterListAddItemWithComment.Click
-        AddSelectedMasterListItemToShoppingList(2)
+        AddSelectedMasterListItemToShoppingList(ADD_MODE_COMMENT)
     End Sub
 
     Private Sub EditCurrentStoreMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EditCurrentStoreMenuItem.Click

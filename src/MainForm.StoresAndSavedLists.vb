@@ -179,7 +179,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub DeleteStore(ByVal intThisStoreID As Integer)
 
-        SetMouseCursor(Me, 1)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
         'this is done by:
         '1) deleting ItemAisleMappings for this store
@@ -224,10 +224,10 @@ Partial Public Class MainForm
             Else
                 Dim OurError As Exception = Nothing
                 If SaveDataFileSuccessful(dSet, OurError) = False Then
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
                     ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", OurError)
                 Else
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
                 End If
             End If
 
@@ -235,7 +235,7 @@ Partial Public Class MainForm
             dSet.Clear()
             dSet.Merge(dsetCopy)
             dsetCopy = Nothing
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
             ShowUnexpectedError(DELETE_STORE_FAILED, ex)
         End Try
     End Sub
@@ -275,7 +275,7 @@ Partial Public Class MainForm
     Private Sub ExportStoreDataMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportStoreDataMenuItem.Click
         'export all item data to an Excel-importable file
 
-        SetMouseCursor(Me, 1)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
         Try
             ' The query runs again each time it is enumerated, once for Count and once for the
             ' loop. It is an inner join, so a mapping whose ItemID has no MasterListItems row is
@@ -300,7 +300,7 @@ Partial Public Class MainForm
                 If My.Computer.FileSystem.DirectoryExists(strExportFilename) = False Then
                     strExportFilename = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
                     If My.Computer.FileSystem.DirectoryExists(strExportFilename) = False Then
-                        SetMouseCursor(Me, 0)
+                        SetMouseCursor(Me, enumMouseCursor.Arrow)
                         ShowAlert(ALERT_NO_VALID_FOLDER, ALERT_CANT_EXPORT_TITLE)
                         Exit Sub
                     End If
@@ -329,7 +329,7 @@ Partial Public Class MainForm
                         .Close()
                     End With
                 End Using
-                SetMouseCursor(Me, 0)
+                SetMouseCursor(Me, enumMouseCursor.Arrow)
 
                 If UserAnsweredQuestionYes(String.Format(STORE_EXPORTED1, gstrCurrentStoreName, strExportFilename) & vbCrLf & vbCrLf & _
                                                                    "Open file location now?", STORE_EXPORTED_TITLE) = True Then
@@ -338,11 +338,11 @@ Partial Public Class MainForm
                 End If
 
             Else
-                SetMouseCursor(Me, 0)
+                SetMouseCursor(Me, enumMouseCursor.Arrow)
                 ShowAlert(ALERT_NO_STORE_DATA, ALERT_CANT_EXPORT_TITLE)
             End If
         Catch ex As Exception
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
             ShowUnexpectedError(ALERT_EXPORT_ERROR, ex)
         End Try
     End Sub
@@ -363,16 +363,16 @@ Partial Public Class MainForm
 
     Private Sub InsertSavedListMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertSavedListMenuItem.Click, butLoadList.Click
         'insert a saved list
-        GoSelectOrDeleteListOrRecipe(1, True)
+        GoSelectOrDeleteListOrRecipe(enumListType.ShoppingList, True)
     End Sub
 
     Private Sub InsertRecipeMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertRecipeMenuItem.Click, butLoadRecipe.Click
         'insert recipe
-        GoSelectOrDeleteListOrRecipe(2, True)
+        GoSelectOrDeleteListOrRecipe(enumListType.Recipe, True)
     End Sub
 
     ''' <summary>
-    ''' intListType 1 means saved lists and any other value means recipes. booSelecting True inserts
+    ''' intListType ShoppingList means saved lists and any other value means recipes. booSelecting True inserts
     ''' the chosen entry, and False deletes it.
     ''' </summary>
     Private Sub GoSelectOrDeleteListOrRecipe(ByVal intListType As Integer, ByVal booSelecting As Boolean)
@@ -381,7 +381,7 @@ Partial Public Class MainForm
         '23may14 this routine gets called after the user presses Delete key in the Master List or Shoppling List
         ' list, so we don't need to worry about selecting a deleted item
 
-        SetMouseCursor(Me, 1)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
         Dim thisDeleteOrSelectForm As SelectSavedListRecipe = SelectSavedListRecipe
 
@@ -399,7 +399,7 @@ Partial Public Class MainForm
 
         If thisDeleteOrSelectForm.lstSavedLists.Items.Count > 0 Then
             If booSelecting = True Then
-                If intListType = 1 Then
+                If intListType = enumListType.ShoppingList Then
                     'assign form text for lists
                     thisDeleteOrSelectForm.Text = SELECT_SAVED_LIST_1
                     thisDeleteOrSelectForm.lblTopText.Text = SELECT_SAVED_LIST_2
@@ -419,7 +419,7 @@ Partial Public Class MainForm
                     thisDeleteOrSelectForm.strHelpTarget = "SavedLists_SelectRecipe"
                 End If
             Else
-                If intListType = 1 Then
+                If intListType = enumListType.ShoppingList Then
                     'assign form text for lists
                     thisDeleteOrSelectForm.Text = DELETE_SAVED_LIST_1
                     thisDeleteOrSelectForm.lblTopText.Text = DELETE_SAVED_LIST_2
@@ -439,7 +439,7 @@ Partial Public Class MainForm
                     thisDeleteOrSelectForm.strHelpTarget = "SavedLists_DeleteRecipe"
                 End If
             End If
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
 
             If thisDeleteOrSelectForm.ShowDialog <> DialogResult.Cancel Then
                 ' A ListID of -1 means no list was chosen, so nothing is inserted, deleted or
@@ -451,26 +451,26 @@ Partial Public Class MainForm
                         InsertListOrRecipeItemsToShoppingList(thisDeleteOrSelectForm.intSelectedListID)
                         ' The data file is saved after an insert; a delete backs up and saves it
                         ' itself.
-                        SetMouseCursor(Me, 1)
+                        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
                         Dim OurError As Exception = Nothing
                         If SaveDataFileSuccessful(dSet, OurError) = False Then
-                            SetMouseCursor(Me, 0)
+                            SetMouseCursor(Me, enumMouseCursor.Arrow)
                             ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", OurError)
                         Else
-                            SetMouseCursor(Me, 0)
+                            SetMouseCursor(Me, enumMouseCursor.Arrow)
                         End If
                     Else
                         DeleteListOrRecipe(thisDeleteOrSelectForm.intSelectedListID, intListType)
-                        SetMouseCursor(Me, 0)
+                        SetMouseCursor(Me, enumMouseCursor.Arrow)
                     End If
                 End If
             Else
                 'do nothing - user canceled the Delete/Select form
             End If
         Else
-            SetMouseCursor(Me, 0)
-            If intListType = 1 Then
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
+            If intListType = enumListType.ShoppingList Then
                 ShowAlert(ALERT_NO_SAVED_LISTS_AVAILABLE, "Shopping List Manager")
             Else
                 ShowAlert(ALERT_NO_RECIPES_AVAILABLE, "Shopping List Manager")
@@ -545,16 +545,16 @@ Partial Public Class MainForm
         ' booProceedWithDelete stays False, but the Or test below still lets the delete go ahead.
         If gbooShowWarningMessages = True Then
             Dim strListName As String = TableLookUp(SavedLists, "ListID", intListID, "ListName")
-            If intListType = 1 Then
+            If intListType = enumListType.ShoppingList Then
                 strDeleteMessage = String.Format(DIALOG_CONFIRM_DELETE_LIST, strListName)
             Else
                 strDeleteMessage = String.Format(DIALOG_CONFIRM_DELETE_RECIPE, strListName)
             End If
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
             booProceedWithDelete = UserAnsweredAlertYes(strDeleteMessage, "Shopping List Manager")
         End If
 
-        SetMouseCursor(Me, 1)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
         'this all needs to be in a Try block in the event there's an error during the delete that we want to trap for
         If gbooShowWarningMessages = False Or booProceedWithDelete = True Then
@@ -581,7 +581,7 @@ Partial Public Class MainForm
                     Next
                 End If
 
-                SetMouseCursor(Me, 0)
+                SetMouseCursor(Me, enumMouseCursor.Arrow)
 
                 If AbortAfterUnsuccessfulDataFileBackup(Me) = True Then
                     SavedLists.Clear()
@@ -602,7 +602,7 @@ Partial Public Class MainForm
                 End If
 
             Catch ex As Exception
-                If intListType = 1 Then
+                If intListType = enumListType.ShoppingList Then
                     ShowUnexpectedError(ERROR_UNABLE_TO_DELETE_LIST, ex)
                 Else
                     ShowUnexpectedError(ERROR_UNABLE_TO_DELETE_RECIPE, ex)

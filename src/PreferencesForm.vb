@@ -15,7 +15,7 @@ Public Class PreferencesForm
     ' --------------------------------------------------------------
     ' Load form.
     ' --------------------------------------------------------------
-    Private Sub SettingsForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub PreferencesForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         ' Ensure all variables are saved.
         My.Settings.Save()

@@ -433,17 +433,17 @@ Public Class PrintForm
     ''' resets the layout for the next job.
     ''' </summary>
     Private Sub butPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butPrint.Click
-        SetMouseCursor(Me, 1)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
         SetUpPrintJob()
 
         ' Set the output on the printer
         Try
             ThisPD.Print()
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
             ShowFlashMessage(LIST_PRINTED, "Shopping List Manager")
             booShoppingListDelivered = True
         Catch ex As Exception
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
             ShowUnexpectedError(LIST_PRINT_ERROR, ex)
         End Try
 
@@ -459,7 +459,7 @@ Public Class PrintForm
         Dim PrintPreviewDialog1 As New PrintPreviewDialog
         Dim ppdlg As Form
 
-        SetMouseCursor(Me, 1)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
         SetUpPrintJob()
 
         ' Set normal view for the current window; the preview's own print controller is undone
@@ -477,9 +477,9 @@ Public Class PrintForm
             .Icon = Me.Icon
             Try
                 .ShowDialog()
-                SetMouseCursor(Me, 0)
+                SetMouseCursor(Me, enumMouseCursor.Arrow)
             Catch ex As Exception
-                SetMouseCursor(Me, 0)
+                SetMouseCursor(Me, enumMouseCursor.Arrow)
                 ShowUnexpectedError(LIST_PRINT_PREVIEW_ERROR, ex)
             End Try
         End With
@@ -1002,7 +1002,7 @@ repeat:                                         'Embedded repeat [since font siz
         Dim strHTML As String
 
         'CURSOR
-        SetMouseCursor(Me, 1)
+        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
         Try
 
@@ -1102,7 +1102,7 @@ repeat:                                         'Embedded repeat [since font siz
             strHTML &= "</table>" & ControlChars.NewLine & "</body>" & ControlChars.NewLine & "</html>" & ControlChars.NewLine
 
         Catch ex As Exception
-            SetMouseCursor(Me, 0)
+            SetMouseCursor(Me, enumMouseCursor.Arrow)
             ShowUnexpectedError(LIST_DELIVERY_SETUP_ERROR, ex)
             ' Nothing half built is delivered.
             Exit Sub
@@ -1141,11 +1141,11 @@ repeat:                                         'Embedded repeat [since font siz
                     Clipboard.SetDataObject(ThisData, True)
 
                     ' -----------------------------------------------------------
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
                     ShowFlashMessage(LIST_COPIED, "Shopping List Manager")
                     booShoppingListDelivered = True
                 Catch ex2 As Exception
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
                     ShowUnexpectedError(LIST_COPY_ERROR, ex2)
                 End Try
 
@@ -1164,13 +1164,13 @@ repeat:                                         'Embedded repeat [since font siz
                     My.Settings.Last_List_Save_Folder = txtSaveFolder.Text
                     booShoppingListDelivered = True
 
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
                     If UserAnsweredQuestionYes(LIST_SAVED1 & vbNewLine & strFullFilePath & vbNewLine & vbNewLine & LIST_SAVED2, "Shopping List Manager") = True Then
                         ' /select opens the folder with the saved file highlighted.
                         Process.Start("explorer.exe", "/select,""" & strFullFilePath & """")
                     End If
                 Catch ex3 As Exception
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
                     ShowUnexpectedError(LIST_SAVE_ERROR, ex3)
                 End Try
 
@@ -1185,11 +1185,10 @@ repeat:                                         'Embedded repeat [since font siz
                 'and the send button is used without re-entering the password in Settings).
                 If MailAccountPassword = "" Then
                     txtGmailPassword.Text = ""
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
                     ShowAlert(REENTER_GMAIL_PASSWORD, "Shopping List Manager")
-                    SetDisplayMode(DMODE_EMAIL, False)
-                    ' DMODE_EMAIL and TAB_EMAIL are both 1, so this opens the email pane.
-                    ShowSettingsPane(DMODE_EMAIL)
+                    SetDisplayMode(TAB_EMAIL, False)
+                    ShowSettingsPane(TAB_EMAIL)
                     txtGmailPassword.Focus()
                     Exit Sub
                 End If
@@ -1234,10 +1233,10 @@ repeat:                                         'Embedded repeat [since font siz
                     My.Settings.Last_Delivery_Email = txtRecipientEmail.Text    'Save email address entered for next time
 
                     booShoppingListDelivered = True
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
                     ShowFlashMessage(LIST_SENT & txtRecipientEmail.Text, "Shopping List Manager")
                 Catch ex4 As Exception
-                    SetMouseCursor(Me, 0)
+                    SetMouseCursor(Me, enumMouseCursor.Arrow)
                     If UserAnsweredAlertYes(String.Format(LIST_EMAIL_ERROR, ex4.Message), LIST_EMAIL_ERROR_TITLE) Then
                         ShowWebHelp(Me, "DeliverList_Email")
                     End If

@@ -59,7 +59,7 @@ Public Class SelectSavedListRecipe
 
     'This public sub is to be called prior to showing this dialog
     'The purpose of this sub is to populate the saved list in the listbox
-    Public Sub PopulateSavedListsOrRecipesList(Optional ByVal intListType As Integer = 1, _
+    Public Sub PopulateSavedListsOrRecipesList(Optional ByVal intListType As Integer = enumListType.ShoppingList, _
                                       Optional ByVal booAllStores As Boolean = True)
         'Save the list type so we can display the correct picture in concordance
         'with the selected item in the list

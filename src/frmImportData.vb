@@ -139,7 +139,7 @@ Public Class frmImportData
       'because unexpected items will have been inserted into
       'the table.
       intHighItemIDInDB = GetHighColVal(MasterListItems, "ItemID")
-      SetMouseCursor(Me, 1)
+      SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
       'There's no "undo" table operation, so let's store the original
       'datatable before we modify it.
@@ -182,7 +182,7 @@ Public Class frmImportData
          Next
 
       Catch Ex As Exception
-         SetMouseCursor(Me, 0)
+         SetMouseCursor(Me, enumMouseCursor.Arrow)
          ShowAlert(String.Format(UPDATE_TABLE_FAILURE, Ex.Message), "Shopping List Manager")
 
          'Save MasterListItemsOriginal to MasterListItems
@@ -199,7 +199,7 @@ Public Class frmImportData
          ' None keeps the form open after a failure.
          Exit Sub
       End Try
-      SetMouseCursor(Me, 0)
+      SetMouseCursor(Me, enumMouseCursor.Arrow)
 
 
       'Backup data file before making any more changes
@@ -218,13 +218,13 @@ Public Class frmImportData
 
       End If
 
-      SetMouseCursor(Me, 1)
+      SetMouseCursor(Me, enumMouseCursor.Hourglass)
       ' The save happens only after a backup exists. On failure the tables are restored and the
       ' dialog stays open so the user can retry or cancel.
       If Not SaveDataFileSuccessful(dSet, SaveException) Then
 
          'Ensure we have the regular mouse pointer
-         SetMouseCursor(Me, 0)
+         SetMouseCursor(Me, enumMouseCursor.Arrow)
 
          'Let the user know we blew it
          ShowUnexpectedError("Whoops, a problem occurred trying to save changes to disk.", SaveException)
@@ -241,7 +241,7 @@ Public Class frmImportData
 
       End If
 
-      SetMouseCursor(Me, 0)
+      SetMouseCursor(Me, enumMouseCursor.Arrow)
 
 
    End Sub
