@@ -263,7 +263,7 @@ Partial Public Class MainForm
                     intItemID = CInt(objListItems(intIndex).ItemID)
                     ' Only process as needed:
                     If ItemAisleMappings.Select("ItemID=" & CStr(intItemID) & " AND StoreID=" & CStr(gintCurrentStoreID)).Count > 0 Then
-                        strName = CStr(TableLookUp(MasterListItems, "ItemID", CStr(intItemID), "ItemName"))
+                        strName = TableLookUp(MasterListItems, "ItemID", CStr(intItemID), "ItemName")
                         siiCheck = New ShoppingListItem(strName, intItemID, CStr(objListItems(intIndex).ItemComment))
                         .Items.Remove(objListItems(intIndex))
                         .Items.Add(siiCheck)
@@ -479,14 +479,7 @@ Partial Public Class MainForm
                             ' slots 1 to 183 only, so slot 0 is never used.
                             Dim strItemCategories(183) As String
 
-                            'Convert to an array for ease of processing:
-                            Dim aryTemp As Array = strItemList
-                            ' LoadItemAndCategoriesArrays takes Array parameters. The results are
-                            ' cast back to String() before they are read.
-                            Dim aryTemp2 As Array = strItemCategories
-                            LoadItemAndCategoriesArrays(aryTemp, aryTemp2)
-                            strItemCategories = CType(aryTemp2, String())
-                            strItemList = CType(aryTemp, String())
+                            LoadItemAndCategoriesArrays(strItemList, strItemCategories)
 
                             For intThisItemID = 1 To 183
                                 'Already have the itemID from the load of the lists.

@@ -145,27 +145,13 @@ Partial Public Class MainForm
             SetCurrentStoreAttributes()
 
             'Configure primary keys
-            Dim tempKeyDef(0) As DataColumn
             ' Setting PrimaryKey checks the rows already loaded, so duplicate or null IDs in the
             ' file throw here and reach the Catch, which offers a backup. It also lets Rows.Find
             ' work on these tables.
-            tempKeyDef(0) = MasterListItems.Columns("ItemID")
-            MasterListItems.PrimaryKey = tempKeyDef
-
-            'Configure primary keys
-            Dim tempKeyDef2(0) As DataColumn
-            tempKeyDef2(0) = DefinedAisles.Columns("AisleID")
-            DefinedAisles.PrimaryKey = tempKeyDef2
-
-            'Configure primary keys
-            Dim tempKeyDef3(0) As DataColumn
-            tempKeyDef3(0) = DefinedCategories.Columns("CategoryID")
-            DefinedCategories.PrimaryKey = tempKeyDef3
-
-            'Configure primary keys
-            Dim tempKeyDef4(0) As DataColumn
-            tempKeyDef4(0) = SavedLists.Columns("ListID")
-            SavedLists.PrimaryKey = tempKeyDef4
+            MasterListItems.PrimaryKey = {MasterListItems.Columns("ItemID")}
+            DefinedAisles.PrimaryKey = {DefinedAisles.Columns("AisleID")}
+            DefinedCategories.PrimaryKey = {DefinedCategories.Columns("CategoryID")}
+            SavedLists.PrimaryKey = {SavedLists.Columns("ListID")}
 
         Catch ex As Exception
             ' Reached for an unreadable file, a missing table, a bad key or a missing store

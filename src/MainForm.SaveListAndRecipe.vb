@@ -93,7 +93,7 @@ Partial Public Class MainForm
             For intN = 0 To lstShoppingList.Items.Count - 1
                 ' Len of Nothing is 0 in Visual Basic, so a missing comment counts as none. This
                 ' is late-bound access, so every list item must expose ItemComment.
-                booListItemHasComment = CBool(Len(lstShoppingList.Items(intN).ItemComment) > 0)
+                booListItemHasComment = Len(lstShoppingList.Items(intN).ItemComment) > 0
                 If booListItemHasComment = True Then
                     pbooListItemsHaveComments = True
                     Exit For

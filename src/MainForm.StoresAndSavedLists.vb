@@ -514,10 +514,10 @@ Partial Public Class MainForm
                     strThisItemName = TableLookUp(MasterListItems, "ItemID", intThisItemID, "ItemName")
                     strThisItemComment = DR!Comment
                     siThisShoppingListItem = New ShoppingListItem(strThisItemName, intThisItemID, strThisItemComment)
-                    .Items.Add(CType(siThisShoppingListItem, ShoppingListItem))
+                    .Items.Add(siThisShoppingListItem)
                     ' Each inserted item is selected so the new items stand out. IndexOf finds
                     ' this exact object, not an equal one.
-                    .SetSelected(.Items.IndexOf(CType(siThisShoppingListItem, ShoppingListItem)), True)
+                    .SetSelected(.Items.IndexOf(siThisShoppingListItem), True)
                     booShoppingListChanged = True
                 Next
 

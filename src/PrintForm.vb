@@ -1269,9 +1269,9 @@ repeat:                                         'Embedded repeat [since font siz
             For intCt = 0 To ListToPrint.Rows.Count - 1
                 dr = ListToPrint.Rows(intCt)
                 intLen = Len(dr(0))
-                If (intLen > intLLA) Then intLLA = CInt(intLen)
+                If (intLen > intLLA) Then intLLA = intLen
                 intLen = Len(dr(1))
-                If (intLen > intLLI) Then intLLI = CInt(intLen)
+                If (intLen > intLLI) Then intLLI = intLen
             Next
         Catch ex As Exception
             ShowUnexpectedError(LIST_DELIVERY_SETUP_ERROR, ex)
