@@ -85,7 +85,7 @@ Partial Public Class MainForm
 
         If pintListItemsToSave > 0 Then
 
-            SetMouseCursor(Me, enumMouseCursor.Hourglass) ' hourglass
+            SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
             pbooListItemsHaveComments = False
             ' cycle through the list items to see if any of them have comments; if so, the user
@@ -104,7 +104,7 @@ Partial Public Class MainForm
             ' Any result other than Cancel counts as confirmation.
             If SaveListForm.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
 
-                SetMouseCursor(Me, enumMouseCursor.Hourglass) ' hourglass
+                SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
                 Try
 
@@ -125,8 +125,6 @@ Partial Public Class MainForm
                     ThisSavedLists.Item("ListID") = ThisNewListID
                     ThisSavedLists.Item("ListName") = ThisStrippedListName
                     ThisSavedLists.Item("StoreID") = gintCurrentStoreID
-                    ' These ListType codes match the 1 and 2 passed to
-                    ' GoSelectOrDeleteListOrRecipe by the delete handlers.
                     ThisSavedLists.Item("ListType") = enumListType.ShoppingList
                     ThisSavedLists.Item("LastUsed") = Now
                     ThisSavedLists.Item("LastModified") = Now
@@ -161,7 +159,7 @@ Partial Public Class MainForm
                         ' The list counts as saved only once the backup went ahead.
                         booShoppingListChanged = False
 
-                        SetMouseCursor(Me, enumMouseCursor.Hourglass) ' hourglass
+                        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
                         ' A failed disk save is only reported. The new rows stay in memory.
                         If SaveDataFileSuccessful(dSet, objException) = False Then
@@ -250,7 +248,7 @@ Partial Public Class MainForm
 
                 Try
 
-                    SetMouseCursor(Me, enumMouseCursor.Hourglass) ' hourglass
+                    SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
                     ThisStrippedListName = Trim(SaveRecipeForm.txtRecipeName.Text)
 
@@ -295,7 +293,7 @@ Partial Public Class MainForm
                         SavedListItems.Merge(ThisSavedListItemsTable)
                     Else
 
-                        SetMouseCursor(Me, enumMouseCursor.Hourglass) ' hourglass
+                        SetMouseCursor(Me, enumMouseCursor.Hourglass)
 
                         If SaveDataFileSuccessful(dSet, objException) = False Then
                             SetMouseCursor(Me, enumMouseCursor.Arrow)  ' done
